@@ -1,0 +1,50 @@
+Partial Class dradetix2Form
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pictBoxDownloadProjView As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxDownloadFileView As System.Windows.Forms.PictureBox
+    Friend WithEvents imgLstView0 As System.Windows.Forms.ImageList
+    Friend WithEvents pictBoxFromToCalcView As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxVarEditorEditGrob As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemEditGrob As System.Windows.Forms.MenuItem
+    Friend WithEvents pictBoxHideSCBar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxShowSCBar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxViewVarEditor As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxViewGrobEditor As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxChangeSize As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemViewVarEditor As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewGrobEditor As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewProject As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewDownload As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewDownloadFile As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewDownloadProject As System.Windows.Forms.MenuItem
+    Friend WithEvents lblListView As System.Windows.Forms.Label
+    Friend WithEvents pictBoxReadyOnly As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemReadOnly As System.Windows.Forms.MenuItem
+    Friend WithEvents panelProject As System.Windows.Forms.Panel
+    Friend WithEvents treeViewProject As System.Windows.Forms.TreeView
+    Friend WithEvents lblProjectName As System.Windows.Forms.Label
+    Friend WithEvents groupBoxProject As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPrjLastSent As System.Windows.Forms.Label
+    Friend WithEvents pictBoxAddVar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxRemoveVar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxOpenAllVar As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemCloseVariable As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemCloseAllVars As System.Windows.Forms.MenuItem
+    Friend WithEvents pictBoxCloseVar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxCloseAllVars As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemAddItem As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemRemoveItem As System.Windows.Forms.MenuItem
+    Friend WithEvents pictBoxCloseAllPrjVars As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemSaveProject As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemSaveProjectAs As System.Windows.Forms.MenuItem
+    Friend WithEvents pictBoxPrjGrobsPort As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSaveProject As System.Windows.Forms.PictureBox
+    Friend WithEvents imgLstSaveProject As System.Windows.Forms.ImageList
+    Friend WithEvents menuItemExit As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemViewDownloadFromCalculator As System.Windows.Forms.MenuItem
+    Friend WithEvents pictBoxSetSendVarOption As System.Windows.Forms.PictureBox
+    Friend WithEvents menuItemHelp As System.Windows.Forms.MenuItem
+    Friend WithEvents lblViewType As System.Windows.Forms.Label
+    Friend WithEvents timerdradetix2 As System.Windows.Forms.Timer
+End Class

@@ -1,0 +1,49 @@
+Partial Class dradetix2Form
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pictBoxSC128 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC129 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC130 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC131 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC132 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC133 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC134 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC135 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC136 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC137 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC138 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC139 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC140 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC141 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC142 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC143 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC144 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC145 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC146 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC147 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC148 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC149 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC150 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC151 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC152 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC153 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC154 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC155 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC156 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC157 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC159 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC171 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC176 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC181 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC187 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC215 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC216 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxSC247 As System.Windows.Forms.PictureBox
+    Friend WithEvents tabVarEditor As System.Windows.Forms.TabControl
+    Friend WithEvents menuItemNewVar As System.Windows.Forms.MenuItem
+    Friend WithEvents menuItemOpenVar As System.Windows.Forms.MenuItem
+    Friend WithEvents panelVarEditor As System.Windows.Forms.Panel
+    Friend WithEvents groupBoxVarEditorTool As System.Windows.Forms.GroupBox
+    Friend WithEvents pictBoxNewVar As System.Windows.Forms.PictureBox
+    Friend WithEvents pictBoxOpenVar As System.Windows.Forms.PictureBox
+End Class
