@@ -3,6 +3,17 @@ Partial Public Class dradetix2Form
 
 #Region " Windows Form Designer generated code "
 
+	Public Sub New()
+		MyBase.New()
+
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+
+		'Add any initialization after the InitializeComponent() call
+
+	End Sub
+
+
 	''' <summary>
 	''' The Windows Forms designer maintains this region, so hand edits here can be overwritten when
 	''' the form is next saved in the designer. Each field is declared WithEvents so that methods

@@ -1,32 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Module modMain
-Public hp_header0 As String
-Public gFindScope As Integer
-Public gFindOptions As Windows.Forms.RichTextBoxFinds
-Public gFindSi As Integer
-Public gFindEnd As Boolean
-Public vareditorinfo() As dradetix2vareditorinfo
-Public projectName As String
-Public num_var_var As Integer
-Public num_var_grob As Integer
-Public num_var_grob_ref As Integer
-Public grob_design_file_num As Integer
-Public projectUpdated As Boolean
-Public var_name_var() As String
-Public var_path_var() As String
-Public var_name_grob() As String
-Public var_edited_date_grob() As Date
-Public var_path_grob() As String
-Public var_name_grob_support() As String
-Public var_edited_date_grob_support() As Date
-Public var_path_grob_support() As String
-Public Const SHAREDWARE_VERSION_NOTICE_TIME As Integer = 20
-Public dradetix2frm As dradetix2Form
-Public dradetix2Findfrm As dradetix2FindForm
-Public gvarEditorPage As Integer
-Public gFindNew As Boolean
-Public gFindFirstIndx As Integer
 'Close all var editor pages
 Public Sub Close_All_Vars()
     ' Two passes: the first closes pages, the second compacts vareditorinfo so the open entries

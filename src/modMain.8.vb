@@ -245,7 +245,7 @@ Partial Module modMain
                     ' The check is case-sensitive and looks only at the first four characters of
                     ' the selection.
                     If Mid(stcom, 1, 4) = "GROB" Then
-                        SetToolView(DRADETIX2TOOL_GROB)
+                        SetToolView(VIEW_GROB_EDITOR)
                         ' mpx = 0 is taken to mean no load point has been picked. Cancel is the
                         ' default button, so pressing Enter aborts.
                         If mpx = 0 Then
@@ -290,7 +290,7 @@ Partial Module modMain
             ' change this test.
             If vareditorinfo(currentEditTabIndex).isGrob = True And (tabPage.Text <> grobSpacePageString) Then
                 If vareditorinfo(currentEditTabIndex).isReadOnly = False Then
-                    SetToolView(DRADETIX2TOOL_GROB)
+                    SetToolView(VIEW_GROB_EDITOR)
                     ' A value of -1 is the Visual Basic True value and marks unsaved grob edits.
                     If grob_dirty = -1 Then
                         resultDialog = MessageBox.Show("GROB Space has been edited." + vbCrLf + _
@@ -511,13 +511,13 @@ Partial Module modMain
         ' back to its inactive image, the even index, while the active image is the next odd
         ' index.
         Select Case viewMode
-            Case DRADETIX2VIEW_PROJECT
+            Case PROJECT_VIEW
                 dradetix2frm.pictBoxProjectView.Image = dradetix2frm.imgLstView0.Images(0)
-            Case DRADETIX2VIEW_DOWNLOADPROJ
+            Case DOWNLOAD_PROJECT_VIEW
                 dradetix2frm.pictBoxDownloadProjView.Image = dradetix2frm.imgLstView0.Images(2)
-            Case DRADETIX2VIEW_DOWNLOADFILE
+            Case DOWNLOAD_FILE_VIEW
                 dradetix2frm.pictBoxDownloadFileView.Image = dradetix2frm.imgLstView0.Images(4)
-            Case DRADETIX2VIEW_CALC
+            Case DOWNLOAD_FILE_FROM_CALC_VIEW
                 dradetix2frm.pictBoxFromToCalcView.Image = dradetix2frm.imgLstView0.Images(6)
         End Select
 
@@ -527,11 +527,11 @@ Partial Module modMain
         dradetix2frm.treeViewDRADETIX2.Enabled = True
 
         Select Case viewMode
-            Case DRADETIX2VIEW_PROJECT
+            Case PROJECT_VIEW
                 SetUpProjectView()
                 dradetix2frm.pictBoxProjectView.Image = dradetix2frm.imgLstView0.Images(1)
                 dradetix2frm.lblRecentProjects.Visible = True
-            Case DRADETIX2VIEW_DOWNLOADPROJ
+            Case DOWNLOAD_PROJECT_VIEW
                 dradetix2frm.lblRecentProjects.Visible = False
                 SetUpListViewForDownloadProject()
                 dradetix2frm.pictBoxDownloadProjView.Image = dradetix2frm.imgLstView0.Images(3)
@@ -547,12 +547,12 @@ Partial Module modMain
                 ' This uses whatever tree node is selected, which may be Nothing if none is.
                 Display_File_Or_Project_View(dradetix2frm.treeViewDRADETIX2.SelectedNode)
 
-            Case DRADETIX2VIEW_DOWNLOADFILE
+            Case DOWNLOAD_FILE_VIEW
                 dradetix2frm.lblRecentProjects.Visible = False
                 SetUpListViewForDownloadFile()
                 dradetix2frm.pictBoxDownloadFileView.Image = dradetix2frm.imgLstView0.Images(5)
                 Display_File_Or_Project_View(dradetix2frm.treeViewDRADETIX2.SelectedNode)
-            Case DRADETIX2VIEW_CALC
+            Case DOWNLOAD_FILE_FROM_CALC_VIEW
                 dradetix2frm.lblRecentProjects.Visible = False
                 ' Calc view has no folder tree, so it is disabled and hidden and no node is passed
                 ' on.
@@ -571,9 +571,9 @@ Partial Module modMain
         ' As in SetUpView, the old tool's button is reset to its inactive image (10 or 12) before
         ' toolMode changes. The active image is the following index.
         Select Case toolMode
-            Case DRADETIX2TOOL_VAR
+            Case VIEW_VAR_EDITOR
                 dradetix2frm.pictBoxViewVarEditor.Image = dradetix2frm.imgLstView0.Images(10)
-            Case DRADETIX2TOOL_GROB
+            Case VIEW_GROB_EDITOR
                 dradetix2frm.pictBoxViewGrobEditor.Image = dradetix2frm.imgLstView0.Images(12)
         End Select
 
@@ -581,7 +581,7 @@ Partial Module modMain
         toolMode = toolType
 
         Select Case toolMode
-            Case DRADETIX2TOOL_VAR
+            Case VIEW_VAR_EDITOR
                 dradetix2frm.pictBoxViewVarEditor.Image = dradetix2frm.imgLstView0.Images(11)
 
                 dradetix2frm.panelGrobEditor.Enabled = False
@@ -598,7 +598,7 @@ Partial Module modMain
                         dradetix2frm.tabVarEditor.TabPages(currentEditTabIndex).Controls(0).Focus()
                     End If
                 End If
-            Case DRADETIX2TOOL_GROB
+            Case VIEW_GROB_EDITOR
                 dradetix2frm.pictBoxViewGrobEditor.Image = dradetix2frm.imgLstView0.Images(13)
 
                 dradetix2frm.panelVarEditor.Enabled = False

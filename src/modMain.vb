@@ -183,7 +183,7 @@ Partial Module modMain
         gCurDir = Reflection.Assembly.GetExecutingAssembly.Location
         ' Strips the file name from the assembly path and leaves no trailing backslash, e.g.
         ' "C:\App\ed.exe": LastIndexOf gives 6, indx is 8, and Mid(s, 1, 6) returns "C:\App".
-        Dim indx As Integer = gCurDir.LastIndexOf("\") + 2
+        Dim indx As Integer = gCurDir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
         gCurDir = Mid(gCurDir, 1, indx - 2)
         set_hp_header()
         dradetix2Init()
