@@ -4,7 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class dradetix2Form
     Inherits System.Windows.Forms.Form
 
-    Private Sub dradetix2Form_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dradetix2Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim frm As System.Windows.Forms.Form
 
@@ -25,7 +25,7 @@ Partial Public Class dradetix2Form
     Private Sub dradetix2Form_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub dradetix2Form_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub dradetix2Form_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' Draws the fixed vertical separator at x = 139 on each form repaint.
         dradetix2Graphics.DrawLine(dradetix2PenLine, 139, 8, 139, 44)
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class dradetix2Form
     ''' In grob tool mode every key goes to the grob editor and is consumed. Otherwise the caret
     ''' position of the active variable tab is saved as the search start.
     ''' </summary>
-    Private Sub dradetix2Form_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dradetix2Form_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim vareditor_idx, kval As Integer
 
         vareditor_idx = dradetix2frm.tabVarEditor.SelectedIndex
@@ -213,7 +213,7 @@ Partial Public Class dradetix2Form
         End Try
     End Sub
 
-    Private Sub dradetix2Form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dradetix2Form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim vareditor_idx, kval As Integer
 
         vareditor_idx = dradetix2frm.tabVarEditor.SelectedIndex

@@ -468,7 +468,7 @@ Partial Public Class dradetix2Form
 		End If
 	End Sub
 
-	Private Sub dradetix2Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+	Private Sub dradetix2Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 		' Closing is cancelled when LastSaveDradetix2 returns False.
 		If LastSaveDradetix2() = False Then
 			e.Cancel = True

@@ -1126,7 +1126,7 @@ Module modGrob
         Dim txt As String
         Dim i, j As Integer
 
-        txt = gCurDir & "\" & "chargrbs"
+        txt = gCurDir & IO.Path.DirectorySeparatorChar & "chargrbs"
 
         Try
 
