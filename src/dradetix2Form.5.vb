@@ -637,7 +637,7 @@ Partial Public Class dradetix2Form
                 ' If a node's text already ends in a backslash, as a drive root's does, FullPath
                 ' doubles the separator when it joins it to the child. The Replace collapses that
                 ' back to one backslash before the path is read.
-                dirs = Directory.GetDirectories(expNode.FullPath.Replace("\\", "\"))
+                dirs = Directory.GetDirectories(expNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar))
             Catch ex As System.IO.IOException
                 dFound = False
             Catch ex As System.Security.SecurityException
@@ -657,7 +657,7 @@ Partial Public Class dradetix2Form
                     For Each dir In dirs
                         ' add the directory 
 
-                        expNode.Nodes.Add(New TreeNode(Mid(dir, dir.LastIndexOf("\") + 2, Len(dir) - dir.LastIndexOf("\") - 1)))
+                        expNode.Nodes.Add(New TreeNode(Mid(dir, dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2, Len(dir) - dir.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1)))
 
                         ' dFound is reset for every folder, so a failed read of one folder's
                         ' subfolders does not hide the subfolders of the next one.
@@ -682,7 +682,7 @@ Partial Public Class dradetix2Form
                                 ' folder that has subfolders gets an expand marker in the tree
                                 ' before it is opened.
                                 For Each subDir In dirsSub
-                                    expNode.Nodes.Item(i).Nodes.Add(New TreeNode(Mid(subDir, subDir.LastIndexOf("\") + 2, Len(subDir) - subDir.LastIndexOf("\") - 1)))
+                                    expNode.Nodes.Item(i).Nodes.Add(New TreeNode(Mid(subDir, subDir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2, Len(subDir) - subDir.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1)))
                                 Next
                             End If
                         End If

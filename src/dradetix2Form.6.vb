@@ -75,14 +75,14 @@ Partial Public Class dradetix2Form
 					For Each lvivar In lvin
 						' The root node text can end in a backslash, which makes FullPath hold a
 						' doubled separator. Collapsing "\\" keeps the path valid.
-						fn = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\") & "\" & lvivar.Text
+						fn = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lvivar.Text
 						ReDim Preserve files(lvid)
 						files(lvid) = fn
 						lvid = lvid + 1
 					Next
 				ElseIf viewMode = 3 Then
 					' Only the first selected item is read as the project file.
-					projectFile = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\") & "\" & lvin.Item(0).Text
+					projectFile = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lvin.Item(0).Text
 					updateFile = False
 
 					Try
@@ -109,7 +109,7 @@ Partial Public Class dradetix2Form
 							' projectName is the folder without its trailing backslash. For
 							' "C:\P\a.hp2", LastIndexOf gives 4, fpos is 6 and projectName is
 							' "C:\P".
-							fpos = projectFile.LastIndexOf("\") + 2
+							fpos = projectFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
 							projectName = Mid(projectFile, 1, fpos - 2)
 							' The project file is read in this order: last download time, version,
 							' a count with that many folder/filename/time triplets, then a second
@@ -137,7 +137,7 @@ Partial Public Class dradetix2Form
 									line = projectdatetime(fndx)
 									'UPDATE 0.52b Continued:  Looked for program variables only updated since download
 									If projectdatetime(fndx).Ticks > dateTimeProject.Ticks Or sendOnlyUpdatedVars = False Or dateTimeProject = #1/1/1990# Then
-										fn = projectFolder(fndx) & "\" & projectfilename(fndx)
+										fn = projectFolder(fndx) & IO.Path.DirectorySeparatorChar & projectfilename(fndx)
 										'UPDATE 0.52b:  Created array of named variables to be sent.
 										ReDim Preserve files(lvid)
 										files(lvid) = fn
@@ -161,7 +161,7 @@ Partial Public Class dradetix2Form
 									line = varDateTime(fndx)
 									'UPDATE 0.52b Continued:  Looked for program variables only updated since download
 									If varDateTime(fndx).Ticks > dateTimeProject.Ticks Or sendOnlyUpdatedVars = False Or dateTimeProject = #1/1/1990# Then
-										fn = varFolder(fndx) & "\" & varFilename(fndx)
+										fn = varFolder(fndx) & IO.Path.DirectorySeparatorChar & varFilename(fndx)
 										'UPDATE 0.52b:  Created array of named variables to be sent.
 										ReDim Preserve files(lvid)
 										files(lvid) = fn
@@ -198,7 +198,7 @@ Partial Public Class dradetix2Form
 							fn = vareditorinfo(fndx).filePath
 							' Example: for "C:\tmp\PROG.hp", LastIndexOf gives 6 and fpos is 8.
 							' Mid then returns "PROG.hp", and stripping ".hp" leaves "PROG".
-							fpos = fn.LastIndexOf("\") + 2
+							fpos = fn.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
 							filename = Mid(fn, fpos, Len(fn) - fpos + 1)
 							If Len(filename) >= 3 Then
 								' ".hp" is tested before ".txt".
@@ -278,7 +278,7 @@ Partial Public Class dradetix2Form
 			For i = 0 To MyFiles.Length - 1
 				' Each dropped file is saved into the folder selected in the tree, with doubled
 				' separators collapsed as in ItemDrag.
-				folder = treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\") & "\"
+				folder = treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
 				Save_Var_From_Calc(MyFiles(i), folder)
 			Next
 			Display_File_Or_Project_View(treeViewDRADETIX2.SelectedNode)
@@ -502,7 +502,7 @@ Partial Public Class dradetix2Form
 		Try
 			' Help is opened from gCurDir. Any exception from Process.Start is reported as a
 			' missing help file.
-			System.Diagnostics.Process.Start(gCurDir & "\dradetix2.chm")
+			System.Diagnostics.Process.Start(gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2.chm")
 		Catch
 			MessageBox.Show("UEdit Help File not found!", _
 								  "Help", _
@@ -705,7 +705,7 @@ Partial Public Class dradetix2Form
 
 	Private Sub PictBoxHelpDoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictBoxHelpDoc.Click
 		Try
-			System.Diagnostics.Process.Start(gCurDir & "\dradetix2.chm")
+			System.Diagnostics.Process.Start(gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2.chm")
 		Catch
 			MessageBox.Show("UEdit Help File not found!", _
 								  "Help", _

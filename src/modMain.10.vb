@@ -60,13 +60,13 @@ Partial Module modMain
 
         ' Settings are read from a UEdit folder under the user's Documents when it exists, and
         ' from gCurDir otherwise. The same choice is made for the image path below.
-        tmpPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & "\UEdit"
+        tmpPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & IO.Path.DirectorySeparatorChar & "UEdit"
         Try
 
             If System.IO.Directory.Exists(tmpPath) Then
-                FileOpen(2, tmpPath & "\dradetix2.ini", OpenMode.Input)
+                FileOpen(2, tmpPath & IO.Path.DirectorySeparatorChar & "dradetix2.ini", OpenMode.Input)
             Else
-                FileOpen(2, gCurDir & "\dradetix2.ini", OpenMode.Input)
+                FileOpen(2, gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2.ini", OpenMode.Input)
             End If
 
             ' The fields are read strictly in sequence, so this order must match the order the
@@ -113,9 +113,9 @@ Partial Module modMain
             Input(2, imageStr)
 
             If System.IO.Directory.Exists(tmpPath) = True Then
-                Display_Grob_From_Str(imageStr, False, tmpPath & "\dradetix2")
+                Display_Grob_From_Str(imageStr, False, tmpPath & IO.Path.DirectorySeparatorChar & "dradetix2")
             Else
-                Display_Grob_From_Str(imageStr, False, gCurDir & "\dradetix2")
+                Display_Grob_From_Str(imageStr, False, gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2")
             End If
 
             grob_dirty = 0
@@ -201,9 +201,9 @@ Partial Module modMain
         Try
 
             If System.IO.Directory.Exists(tmpPath) Then
-                FileOpen(2, tmpPath & "\hp4xcmdlst", OpenMode.Input)
+                FileOpen(2, tmpPath & IO.Path.DirectorySeparatorChar & "hp4xcmdlst", OpenMode.Input)
             Else
-                FileOpen(2, gCurDir & "\hp4xcmdlst", OpenMode.Input)
+                FileOpen(2, gCurDir & IO.Path.DirectorySeparatorChar & "hp4xcmdlst", OpenMode.Input)
             End If
             Input(2, numCmdFuncNames)
             ' A count of 0 gives an empty array.
@@ -250,7 +250,7 @@ Partial Module modMain
 
         ' Splits at the first backslash, and the root node text keeps it. For "C:\Proj\a\b.prj",
         ' path is "C:\" and nodeName is "Proj\a\b.prj".
-        loc1 = prjPath.IndexOf("\")
+        loc1 = prjPath.IndexOf(IO.Path.DirectorySeparatorChar)
         path = Mid(prjPath, 1, loc1 + 1)
         nodeName = Mid(prjPath, Len(path) + 1, Len(prjPath) - loc1 - 1)
 
@@ -266,7 +266,7 @@ Partial Module modMain
         Next
         more = True
         Do While more
-            loc1 = nodeName.IndexOf("\")
+            loc1 = nodeName.IndexOf(IO.Path.DirectorySeparatorChar)
             If loc1 = -1 Then
                 ' The final segment, which has no backslash, is never selected, so only the
                 ' folders above it get expanded.
@@ -287,7 +287,7 @@ Partial Module modMain
                     itemName = parentNode.Nodes(ind1).Text
                     If itemName = path Then
                         dradetix2frm.treeViewDRADETIX2.SelectedNode = parentNode.Nodes(ind1)
-                        path = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\")
+                        path = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar)
                         dradetix2frm.treeViewDRADETIX2.SelectedNode.Expand()
                         Exit For
                     End If

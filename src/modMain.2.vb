@@ -592,7 +592,7 @@ Partial Module modMain
                     tp.Controls.Add(pb)
                     tp.Controls.Add(grobname_lbl)
                     tp.Controls.Add(path_lbl)
-                    kgrobname = var_path_grob(ipict) & "\" & var_name_grob(ipict)
+                    kgrobname = var_path_grob(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob(ipict)
                     path_lbl.Text = " " & var_name_grob(ipict)
 
                     'erase array of pixels in the actible harware grob image display 
@@ -632,7 +632,7 @@ Partial Module modMain
                     tp.Controls.Add(pb)
                     tp.Controls.Add(grobname_lbl)
                     tp.Controls.Add(path_lbl)
-                    kgrobname = var_path_grob_support(ipict) & "\" & var_name_grob_support(ipict)
+                    kgrobname = var_path_grob_support(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob_support(ipict)
                     path_lbl.Text = " " & var_name_grob_support(ipict)
 
                     'erase array of pixels in the actible harware grob image display 

@@ -203,7 +203,7 @@ Partial Module modMain
                     ' Mid is 1-based, so +1 converts from LastIndexOf's 0-based index and +1 more
                     ' skips the backslash. "C:\a\PROG.hp": LastIndexOf=4, i=6, result "PROG.hp".
                     ' With no backslash i=1 and the whole name is kept.
-                    i = tmp_folder1.LastIndexOf("\") + 2
+                    i = tmp_folder1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                     tmp_folder1 = Mid(tmp_folder1, i, Len(tmp_folder1) - i + 1)
                     If Len(tmp_folder1) >= 3 Then
                         ' The suffix match is case-sensitive, so ".HP" or ".TXT" stays in the tab
@@ -276,7 +276,7 @@ Partial Module modMain
                 If filenm = "" Then
                     gg = MessageBox.Show("Save current variable?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Else
-                    ii = filenm.LastIndexOf("\") + 2
+                    ii = filenm.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                     filenm = Mid(filenm, ii, Len(filenm) - ii + 1)
                     gg = MessageBox.Show("Save '" & filenm & "'?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 End If
@@ -448,7 +448,7 @@ checklines:
                     vareditorinfo(si).fromCalc = FALSE
                     dradetix2frm.tabVarEditor.TabPages(si).ImageIndex = 0
                     dradetix2frm.tabVarEditor.TabPages(si).ToolTipText = filen
-                    sploc = filen.LastIndexOf("\") + 2
+                    sploc = filen.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                     filen = Mid(filen, sploc, Len(filen) - sploc + 1)
                     dradetix2frm.tabVarEditor.TabPages(si).Text = filen
 
@@ -458,7 +458,7 @@ checklines:
                         ' case-insensitive match on folder plus name marks the project entry
                         ' edited.
                         For j = 1 To num_var_var
-                            If UCase(vareditorinfo(si).filePath) = UCase(var_path_var(j) & "\" & var_name_var(j)) Then
+                            If UCase(vareditorinfo(si).filePath) = UCase(var_path_var(j) & IO.Path.DirectorySeparatorChar & var_name_var(j)) Then
                                 projectUpdated = TRUE
                                 var_edited_date_var(j) = Date.Now
                                 SaveProjectDisplayStatus()
@@ -476,7 +476,7 @@ checklines:
                             tmpfn = vareditorinfo(si).filePath
                             ' "C:\p\X": LastIndexOf=4, jj=6, so filen="X" and
                             ' pathn=Mid(1,4)="C:\p", with no trailing backslash.
-                            jj = tmpfn.LastIndexOf("\") + 2
+                            jj = tmpfn.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                             filen = Mid(tmpfn, jj, Len(tmpfn) - jj + 1)
                             pathn = Mid(tmpfn, 1, jj - 2)
                             Add_Var(pathn, filen)

@@ -66,7 +66,7 @@ Public Sub CloseAllPrjVars(ByVal cflag As Boolean)
             'search through editors to find it
             For index = 0 To gvarEditorPage - 1
                 ' Only the first editor open on a given path is considered.
-                If UCase(vareditorinfo(index).filePath) = UCase(var_path_var(i) & "\" & var_name_var(i)) Then
+                If UCase(vareditorinfo(index).filePath) = UCase(var_path_var(i) & IO.Path.DirectorySeparatorChar & var_name_var(i)) Then
                     'see if we should really close it or not--if not updated, then close
                     'gotta close it if the variable information updates (from if updated changed between opened variables list and graphics integration check
                     If vareditorinfo(index).updated = False Or cflag = True Then Close_Var(True, index)
@@ -83,7 +83,7 @@ Public Sub CloseAllPrjVars(ByVal cflag As Boolean)
         For i = 1 To num_var_grob 'process just the main princs first
             'search through editors to find them
             For index = 0 To gvarEditorPage - 1
-                If UCase(vareditorinfo(index).filePath) = UCase(var_path_grob(i) & "\" & var_name_grob(i)) Then
+                If UCase(vareditorinfo(index).filePath) = UCase(var_path_grob(i) & IO.Path.DirectorySeparatorChar & var_name_grob(i)) Then
                     'see if we should really close it or not--if not updated, then close
                     'gotta close it if the variable information updates (from if updated changed between opened variables list and graphics integration check
                     If vareditorinfo(index).updated = False Or cflag = True Then Close_Var(True, index)
@@ -100,7 +100,7 @@ Public Sub CloseAllPrjVars(ByVal cflag As Boolean)
         For i = 1 To num_var_grob_ref 'process just the main princs first
             'search through editors to find them
             For index = 0 To gvarEditorPage - 1
-                If UCase(vareditorinfo(index).filePath) = UCase(var_path_grob_support(i) & "\" & var_name_grob_support(i)) Then
+                If UCase(vareditorinfo(index).filePath) = UCase(var_path_grob_support(i) & IO.Path.DirectorySeparatorChar & var_name_grob_support(i)) Then
                     'see if we should really close it or not--if not updated, then close
                     'gotta close it if the variable information updates (from if updated changed between opened variables list and graphics integration check
                     If vareditorinfo(index).updated = False Or cflag = True Then Close_Var(True, index)
@@ -414,7 +414,7 @@ Public Sub SaveGrob()
         Save_GrobData(first)
 
         'then get the prefix for the cfg file
-        last = first.LastIndexOf("\") + 2
+        last = first.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
         ' last turns the 0-based index of the final backslash into the 1-based start of the name.
         ' For "C:\a\grobdesign7" the backslash at 4 gives 6, and Mid yields "grobdesign7". Keeping
         ' the default name advances the counter so the next default differs.
@@ -428,7 +428,7 @@ Public Sub SaveGrob()
         If num_var_grob <> 0 Then
 
             For j As Object = 1 To num_var_grob
-                If (UCase(first) = UCase(var_path_grob(j) & "\" & var_name_grob(j))) Then
+                If (UCase(first) = UCase(var_path_grob(j) & IO.Path.DirectorySeparatorChar & var_name_grob(j))) Then
                     projectUpdated = True
                     var_edited_date_grob(j) = Date.Now
                     SaveProjectDisplayStatus()
@@ -444,7 +444,7 @@ Public Sub SaveGrob()
             If num_var_grob_ref <> 0 Then
 
                 For j As Object = 1 To num_var_grob_ref
-                    If (UCase(first) = UCase(var_path_grob_support(j) & "\" & var_name_grob_support(j))) Then
+                    If (UCase(first) = UCase(var_path_grob_support(j) & IO.Path.DirectorySeparatorChar & var_name_grob_support(j))) Then
                         projectUpdated = True
                         var_edited_date_grob_support(j) = Date.Now
                         SaveProjectDisplayStatus()
@@ -464,7 +464,7 @@ Public Sub SaveGrob()
             answer = MessageBox.Show("Add file to project '" & namePosition & "'? ", "Save GROB", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
             If answer = System.Windows.Forms.DialogResult.Yes Then
                 'we need to add file to project here
-                last = first.LastIndexOf("\") + 2
+                last = first.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                 'add filename to list of project files and compute name position for addition to current file list
                 filename = Mid(first, last, (Len(first) - last + 1))
                 ' last - 2 drops the backslash: "C:\a\grobdesign7" gives "C:\a".

@@ -301,7 +301,7 @@ Partial Module modMain
         ' gives 3, +2 gives Mid position 5, and the result is "Demo". Without a backslash the
         ' whole name is kept.
         projectName = VB.Mid(fprojName, 1, Len(fprojName) - 4)
-        idx = projectName.LastIndexOf("\") + 2
+        idx = projectName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
         projectName = VB.Mid(projectName, idx, Len(projectName) - idx + 1)
         dradetix2frm.lblProjectName.Text = projectName
         dradetix2ToolTip.SetToolTip(dradetix2frm.lblProjectName, fprojName)
@@ -472,7 +472,7 @@ End Sub
             ' Shows the file name without folder or extension, derived the same way as
             ' projectName.
             ss = VB.Mid(gRecentProjects(indx), 1, Len(gRecentProjects(indx)) - 4)
-            id = ss.LastIndexOf("\") + 2
+            id = ss.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
             ss = VB.Mid(ss, id, Len(ss) - id + 1)
             tab.TextAlign = ContentAlignment.MiddleLeft
             tab.Text = ss

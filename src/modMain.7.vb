@@ -43,7 +43,7 @@ Partial Module modMain
                 runningCount = t.Index
                 ' Tree nodes are 0-based but the variable arrays are filled from 1, so node index
                 ' n maps to array entry n + 1.
-                Call Open_Var(var_path_grob_support(runningCount + 1) & "\" & var_name_grob_support(runningCount + 1))
+                Call Open_Var(var_path_grob_support(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_grob_support(runningCount + 1))
 
             Next
         End If
@@ -53,7 +53,7 @@ Partial Module modMain
         Else
             For Each t In trNodes
                 runningCount = t.Index
-                Call Open_Var(var_path_grob(runningCount + 1) & "\" & var_name_grob(runningCount + 1))
+                Call Open_Var(var_path_grob(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_grob(runningCount + 1))
             Next
         End If
 
@@ -62,7 +62,7 @@ Partial Module modMain
         Else
             For Each t In trNodes
                 runningCount = t.Index
-                Call Open_Var(var_path_var(runningCount + 1) & "\" & var_name_var(runningCount + 1))
+                Call Open_Var(var_path_var(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_var(runningCount + 1))
             Next
         End If
 
@@ -100,14 +100,14 @@ Partial Module modMain
                 ' GROB design node.
                 If selNode.Parent.Text = "Non-GROB Variables" Then
                     varNum = selNode.Index
-                    Call Open_Var(var_path_var(varNum + 1) & "\" & var_name_var(varNum + 1))
+                    Call Open_Var(var_path_var(varNum + 1) & IO.Path.DirectorySeparatorChar & var_name_var(varNum + 1))
                 Else
                     If selNode.Parent.Text = "GROB Variables" Then
                         varNum = selNode.Index
-                        Call Open_Var(var_path_grob(varNum + 1) & "\" & var_name_grob(varNum + 1))
+                        Call Open_Var(var_path_grob(varNum + 1) & IO.Path.DirectorySeparatorChar & var_name_grob(varNum + 1))
                     Else
                         varNum = selNode.Index
-                        Call Open_Var(var_path_grob_support(varNum + 1) & "\" & var_name_grob_support(varNum + 1))
+                        Call Open_Var(var_path_grob_support(varNum + 1) & IO.Path.DirectorySeparatorChar & var_name_grob_support(varNum + 1))
                     End If
                 End If
             End If
@@ -313,7 +313,7 @@ Partial Module modMain
                 ' = 9 (1-based start after the slash), and Mid returns "demo". With no backslash,
                 ' i = 1 and the whole string is kept.
                 projectName = Mid(saveName, 1, Len(saveName) - 4)
-                i = projectName.LastIndexOf("\") + 2
+                i = projectName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                 projectName = Mid(projectName, i, Len(projectName) - i + 1)
                 SaveProjectFile(saveName)
 
@@ -480,7 +480,7 @@ Partial Module modMain
             ' lastSlash is first a 1-based position, then it is reused below as the loop counter.
             ' For "C:\proj\demo.hp2", LastIndexOf is 7, so lastSlash = 9 and projDirectory =
             ' Mid(..., 1, 7) = "C:\proj", with no trailing slash.
-            lastSlash = fprojName.LastIndexOf("\") + 2
+            lastSlash = fprojName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
             projDirectory = Mid(fprojName, 1, lastSlash - 2)
 
             ' The last-sent date is saved as it is; only UpdateLastDownloadProjectFile moves it

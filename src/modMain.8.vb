@@ -55,7 +55,7 @@ Partial Module modMain
             ' folder part without its trailing backslash. For example, "C:\p\a.prj" gives 4 + 2 =
             ' 6, and Mid(..., 1, 4) gives "C:\p". With no backslash the length is -1, Mid raises
             ' an error, and the Catch below returns False.
-            ip1 = fprojName.LastIndexOf("\") + 2
+            ip1 = fprojName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
             lprjpth = Mid(fprojName, 1, ip1 - 2)
 
             If oldProj = False Then
@@ -441,7 +441,7 @@ Partial Module modMain
                         ' Only the last path segment is shown. For example, "C:\Windows" gives f =
                         ' 4 and Mid(dir, 4, 7) = "Windows". Only one level below each drive is
                         ' loaded here.
-                        f = dir.LastIndexOf("\") + 2
+                        f = dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                         nodeText = Mid(dir, f, Len(dir) - f + 1)
                         dradetix2frm.treeViewDRADETIX2.Nodes(t - 1).Nodes.Add(New TreeNode(nodeText))
                     Next

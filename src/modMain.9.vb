@@ -29,9 +29,9 @@ Partial Module modMain
                     ' TreeNode.FullPath joins node texts with "\", so a drive node such as "C:\"
                     ' gives "C:\\dir"; collapsing the doubled separator gives a usable folder
                     ' path.
-                    files = Directory.GetFiles(selNode.FullPath.Replace("\\", "\"))
+                    files = Directory.GetFiles(selNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar))
                 Case 3
-                    files = Directory.GetFiles(selNode.FullPath.Replace("\\", "\"), "*.hp2")
+                    files = Directory.GetFiles(selNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar), "*.hp2")
             End Select
         Catch
             ' On failure files stays Nothing, and noError keeps the loops below from touching it.
@@ -45,7 +45,7 @@ Partial Module modMain
                         For Each fs In files
                             'strip path away
                             '------------------
-                            xpos = fs.LastIndexOf("\") + 2
+                            xpos = fs.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                             sp = Mid(fs, xpos, Len(fs) - xpos + 1)
                             Dim lstView As System.Windows.Forms.ListViewItem
                             lstView = New System.Windows.Forms.ListViewItem
@@ -83,7 +83,7 @@ Partial Module modMain
                             Dim lstView As System.Windows.Forms.ListViewItem
                             lstView = New System.Windows.Forms.ListViewItem
                             fs = vareditorinfo(hp_indx).filePath
-                            xpos = fs.LastIndexOf("\") + 2
+                            xpos = fs.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                             sp = Mid(fs, xpos, Len(fs) - xpos + 1)
                             If Len(sp) >= 3 Then
                                 ' Only a trailing ".hp" or ".txt" is dropped, so "PROG.hp" shows
@@ -138,7 +138,7 @@ Partial Module modMain
         frtb = New System.Windows.Forms.RichTextBox
         ' Same name extraction as the list view, so the saved file gets the displayed name without
         ' ".hp" or ".txt".
-        xpos = sourceFilePath.LastIndexOf("\") + 2
+        xpos = sourceFilePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
         varNm = Mid(sourceFilePath, xpos, Len(sourceFilePath) - xpos + 1)
         If Len(varNm) >= 3 Then
             If Mid(varNm, Len(varNm) - 2, 3) = ".hp" Then
@@ -290,7 +290,7 @@ Partial Module modMain
         Dim fStyle As Byte
         Dim num_user_defined_vars As Integer
         ' Personal is the user's Documents folder; preferences go in its UEdit subfolder.
-        prevDir = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) + "\UEdit"
+        prevDir = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) + IO.Path.DirectorySeparatorChar + "UEdit"
         'Create pre-view folder if does not exist
         '-------------------------------------------------------------
         If System.IO.Directory.Exists(prevDir) Then
@@ -306,7 +306,7 @@ Partial Module modMain
             ' The values below form a fixed sequence, and the reader must take them in the same
             ' order and count. File number 1 is closed in each Finally, so the next FileOpen(1)
             ' can reuse it.
-            FileOpen(1, prevDir + "\dradetix2.ini", OpenMode.Output)
+            FileOpen(1, prevDir + IO.Path.DirectorySeparatorChar + "dradetix2.ini", OpenMode.Output)
             '1 - Number of variable editor pages that are from users' defined (not pulled from calculators)
             '-----------------------------------------------------------------------
             If gvarEditorPage <> 0 Then
@@ -406,7 +406,7 @@ Partial Module modMain
         'Save dradetix2 initialization No.2 information - Grob color used in the pictBoxPreview
         '--------------------------------------------------------------
         Try
-            FileOpen(1, prevDir + "\dradetix2.pxc", OpenMode.Output)
+            FileOpen(1, prevDir + IO.Path.DirectorySeparatorChar + "dradetix2.pxc", OpenMode.Output)
             ' Width and height come first so the reader knows how many values follow: 131 × 80 =
             ' 10480 ARGB integers. Columns are the outer loop, each holding 80 rows, and
             ' grob_colors must be indexable from (1,1) to (131,80).
@@ -426,7 +426,7 @@ Partial Module modMain
         'Save dradetix2 TI command/function list
         '--------------------------------------------------------------
         Try
-            FileOpen(1, prevDir + "\hp4xcmdlst", OpenMode.Output)
+            FileOpen(1, prevDir + IO.Path.DirectorySeparatorChar + "hp4xcmdlst", OpenMode.Output)
             '1) number of command/function names
             Write(1, numCmdFuncNames)
             '2) command/function names

@@ -224,6 +224,7 @@ Partial Module modMain
         gFindOptions = RichTextBoxFinds.None
         grob_design_file_num = 1
         dradetix2frm.tabVarEditor.ImageList = dradetix2frm.imgLstTabVarEditor
+        dradetix2frm.treeViewDRADETIX2.PathSeparator = IO.Path.DirectorySeparatorChar
 
         get_char_file()
         projectName = ""
@@ -322,7 +323,7 @@ Partial Module modMain
                 For Each lItem In item
                     ' If a node's text already ends in a backslash, such as a drive root "C:\",
                     ' FullPath gives "C:\\Data"; the Replace turns it into "C:\Data".
-                    varName = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\") & "\" & lItem.Text
+                    varName = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lItem.Text
                     OpenProject(varName)
                     ' Only the first selected project is opened; in the file view every selected
                     ' item is opened.
@@ -331,7 +332,7 @@ Partial Module modMain
             Case DOWNLOAD_FILE_VIEW
                 item = dradetix2frm.listViewDRADETIX2.SelectedItems
                 For Each lItem In item
-                    varName = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\") & "\" & lItem.Text
+                    varName = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lItem.Text
                     Open_Var(varName)
                 Next
 
@@ -352,7 +353,7 @@ Partial Module modMain
                 item = dradetix2frm.listViewDRADETIX2.SelectedItems
                 For Each lItem In item
                     ' A non-empty folder makes Add_Var skip its file dialog.
-                    Add_Var(dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace("\\", "\"), lItem.Text)
+                    Add_Var(dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar), lItem.Text)
                 Next
         End Select
     End Sub
@@ -389,14 +390,14 @@ Partial Module modMain
             End If
             ' Splits the chosen path, e.g. "C:\Data\PROG": LastIndexOf gives 7, indx1 is 9,
             ' fileName is "PROG" and varPath is "C:\Data".
-            indx1 = var_name.LastIndexOf("\") + 2
+            indx1 = var_name.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
             fileName = Mid(var_name, indx1, Len(var_name) - indx1 + 1)
             varPath = Mid(var_name, 1, indx1 - 2)  'get path name
         End If
 
         ' Both branches rebuild the full path here, so the dialog and the list view reach the same
         ' checks.
-        var_name = varPath & "\" & fileName    'full var path+var name
+        var_name = varPath & IO.Path.DirectorySeparatorChar & fileName    'full var path+var name
 
         If Not CheckIfGrob(var_name) Then
 
