@@ -1,0 +1,73 @@
+Imports System.Collections.Concurrent
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's start-up as modMain.Main does, up to the intro's ShowDialog, once for all
+''' tests, with HOME (test.runsettings) holding no UEdit folder; then shows the main form. The
+''' forms and every test body live on one STA thread, as in the program.
+''' </summary>
+Public Class StartedProgram
+    Public Shared ReadOnly Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+    Private Shared ReadOnly Work As New BlockingCollection(Of Action)
+    Private Shared ReadOnly UiThread As Thread = StartUiThread()
+
+    Public Sub New()
+        Run(Sub()
+                If Directory.Exists(Path.Combine(Home, "UEdit")) Then Directory.Delete(Path.Combine(Home, "UEdit"), True)
+                gCurDir = Path.GetDirectoryName(GetType(modMain).Assembly.Location)
+                dradetix2frm.timerdradetix2.Enabled = False ' the intro's timer would ShowDialog the main form
+                set_hp_header()
+                dradetix2Init()
+                setupSpecialChar(isLiteEdition(False, ""))
+                If Not SetUpDriveDirNodes() Then Throw New Exception("no folder tree")
+                SetUpView(viewMode)
+                SetToolView(toolMode)
+                GetApplicationInfo()
+                dradetix2frm.treeViewDRADETIX2.SelectedNode = dradetix2frm.treeViewDRADETIX2.Nodes.Item(0)
+                Display_File_Or_Project_View(dradetix2frm.treeViewDRADETIX2.SelectedNode)
+                dradetix2frm.Show()
+            End Sub)
+    End Sub
+
+    Private Shared Function StartUiThread() As Thread
+        Dim t As New Thread(Sub()
+                                For Each a As Action In Work.GetConsumingEnumerable()
+                                    a()
+                                Next
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>Runs body on the forms' thread, lets the form handle its messages, and rethrows what body threw.</summary>
+    Public Shared Sub Run(body As Action)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim done As New ManualResetEventSlim()
+        Work.Add(Sub()
+                     Try
+                         body()
+                         Application.DoEvents()
+                     Catch ex As Exception
+                         failure = ExceptionDispatchInfo.Capture(ex)
+                     End Try
+                     done.Set()
+                 End Sub)
+        done.Wait()
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>A new empty folder under the temporary folder.</summary>
+    Public Shared Function TempFolder() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "uedit-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+End Class
+
+<CollectionDefinition("UEdit")>
+Public Class UEditCollection
+    Implements ICollectionFixture(Of StartedProgram)
+End Class
