@@ -235,7 +235,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxGrobWorkSpace_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pictBoxGrobWorkSpace_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pictBoxGrobWorkSpace.Paint
 
         Dim g As Graphics
 
@@ -245,7 +245,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxGrobPenWidth_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxGrobPenWidth_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxGrobPenWidth.Click
 
         ' Pen width cycles 1..2 and shows toolbox images 8..9.
         DrawPen += 1
@@ -256,7 +256,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxMergeMode_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxMergeMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxMergeMode.Click
 
         grob_merge_mode += 1
         ' Merge mode cycles 1..3 (REPL, GOR, GXOR) and shows images 10..12.
@@ -268,7 +268,7 @@ Partial Public Class dradetix2Form
     End Sub
 
 
-    Private Sub pictBoxGrobCenterMode_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxGrobCenterMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxGrobCenterMode.Click
         centermode += 1
         ' Center mode cycles 1..3 and shows images 0..2.
         If centermode > 3 Then centermode = 1
@@ -278,7 +278,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxCharSize_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxCharSize_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCharSize.Click
 
         Dim sp As Integer
 
@@ -302,7 +302,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxGrobPen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxGrobPen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxGrobPen.Click
 
         DrawOn += 1
         ' Pen mode cycles 1..2 (pixel on, pixel off) and shows images 6..7. Together with the
@@ -320,7 +320,7 @@ Partial Public Class dradetix2Form
     ''' wide and 3 high, so cell (3,2) starts at pixel (8,3). Get_cell_x and Get_cell_y give 0 off
     ''' the grid, and every branch skips on 0.
     ''' </summary>
-    Private Sub pictBoxGrobWorkSpace_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pictBoxGrobWorkSpace_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictBoxGrobWorkSpace.MouseMove
         Dim x, y As Integer
         Dim x0, y0, x1, y1 As Integer
 
@@ -403,7 +403,7 @@ Partial Public Class dradetix2Form
 
     End Sub
 
-    Private Sub pictBoxGrobWorkSpace_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxGrobWorkSpace_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxGrobWorkSpace.MouseLeave
 
         lblCoordinates.Text = ""
 

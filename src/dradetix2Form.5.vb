@@ -4,7 +4,7 @@ Partial Public Class dradetix2Form
     Inherits System.Windows.Forms.Form
 
     ' Grob Workspace Events
-    Private Sub pictBoxGrobWorkSpace_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pictBoxGrobWorkSpace_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictBoxGrobWorkSpace.MouseDown
         ' Handles a press on the grob grid. DrawGrob picks the tool: 0 draw, 1 first select point,
         ' 2 delete pixel, 4 pick color, and any other value the select-box or move branch.
         ' Get_cell_x and Get_cell_y are treated as returning 0 when the point is off the grid.
@@ -142,7 +142,7 @@ Partial Public Class dradetix2Form
     ''' Completes a move and returns every tool except Move (3) to Draw mode. That makes Select,
     ''' Delete Pixel and Pick Color single-press tools.
     ''' </summary>
-    Private Sub pictBoxGrobWorkSpace_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pictBoxGrobWorkSpace_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pictBoxGrobWorkSpace.MouseUp
 
         If DrawGrob = 3 And smvx0 <> 0 Then
             ' Save Mouse Point
@@ -183,92 +183,92 @@ Partial Public Class dradetix2Form
         If DrawGrob <> 3 Then DrawGrob = 0
     End Sub
 
-    Private Sub pictBoxSelectPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxSelectPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxSelectPoint.Click
         Select_Point()
     End Sub
 
-    Private Sub pictBoxPickUpGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxPickUpGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxPickUpGrob.Click
         Pick_Up_Grob()
     End Sub
 
-    Private Sub pictBoxPixelColor_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxPixelColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxPixelColor.Click
         Change_Pen_Color()
     End Sub
 
-    Private Sub pictBoxCutGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxCutGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCutGrob.Click
         Cut_Grob()
     End Sub
 
-    Private Sub pictBoxCopyGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxCopyGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCopyGrob.Click
         Copy_Grob()
     End Sub
 
-    Private Sub pictBoxPasteGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxPasteGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxPasteGrob.Click
         Paste_Grob()
     End Sub
 
-    Private Sub pictBoxClearGrobWS_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxClearGrobWS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxClearGrobWS.Click
         New_Grob()
     End Sub
 
-    Private Sub pictBoxDrawLineBox_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxDrawLineBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxDrawLineBox.Click
         Draw_Line_Box()
     End Sub
 
-    Private Sub pictBoxMoveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxMoveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxMoveGrob.Click
         Move_Grob()
     End Sub
 
-    Private Sub pictBoxCenterGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxCenterGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCenterGrob.Click
         Center_Grob()
     End Sub
 
-    Private Sub pictBoxChangeColor_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxChangeColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxChangeColor.Click
         Change_Color()
     End Sub
-    Private Sub menuItemCutGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemCutGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCutGrob.Click
         ' Unlike the toolbox picture boxes, the menu versions switch to tool view 2 before running
         ' the grob action.
         SetToolView(2)
         Cut_Grob()
     End Sub
 
-    Private Sub menuItemCopyGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemCopyGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCopyGrob.Click
         SetToolView(2)
         Copy_Grob()
     End Sub
 
-    Private Sub menuItemPasteGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemPasteGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemPasteGrob.Click
         SetToolView(2)
         Paste_Grob()
     End Sub
 
-    Private Sub menuItemClearWorkSpace_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemClearWorkSpace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemClearWorkSpace.Click
         SetToolView(2)
         New_Grob()
     End Sub
 
-    Private Sub menuItemSelectPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemSelectPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSelectPoint.Click
         SetToolView(2)
         Select_Point()
     End Sub
 
-    Private Sub menuItemSelectRegion_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemSelectRegion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSelectRegion.Click
         SetToolView(2)
         Pick_Up_Grob()
     End Sub
 
-    Private Sub menuItemMoveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemMoveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemMoveGrob.Click
         SetToolView(2)
         Move_Grob()
     End Sub
 
-    Private Sub menuItemCenterGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemCenterGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCenterGrob.Click
         SetToolView(2)
         Center_Grob()
     End Sub
 
-    Private Sub menuItemDrawLineBox_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub menuItemDrawLineBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemDrawLineBox.Click
         SetToolView(2)
         Draw_Line_Box()
     End Sub
@@ -565,11 +565,11 @@ Partial Public Class dradetix2Form
         Save_All_Vars()
     End Sub
 
-    Private Sub pictBoxSaveGrob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxSaveGrob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxSaveGrob.Click
         SaveGrob()
     End Sub
 
-    Private Sub pictBoxOpenGrob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pictBoxOpenGrob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxOpenGrob.Click
         OpenGrob()
     End Sub
 

@@ -487,12 +487,12 @@ Partial Public Class dradetix2Form
 		SetSendVarToHPOption()
 	End Sub
 
-	Private Sub menuItemOpenGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub menuItemOpenGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemOpenGrob.Click
 		SetToolView(2)
 		OpenGrob()
 	End Sub
 
-	Private Sub menuItemSaveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub menuItemSaveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSaveGrob.Click
 		SetToolView(2)
 		SaveGrob()
 	End Sub
