@@ -599,13 +599,11 @@ Partial Class dradetix2Form
         'menuItemViewDownloadFile
         '
         Me.menuItemViewDownloadFile.Index = 0
-        Me.menuItemViewDownloadFile.Shortcut = System.Windows.Forms.Shortcut.CtrlF
         Me.menuItemViewDownloadFile.Text = "&File"
         '
         'menuItemViewDownloadProject
         '
         Me.menuItemViewDownloadProject.Index = 1
-        Me.menuItemViewDownloadProject.Shortcut = System.Windows.Forms.Shortcut.CtrlP
         Me.menuItemViewDownloadProject.Text = "&Project"
         '
         'menuItemViewDownloadFromCalculator
@@ -642,19 +640,16 @@ Partial Class dradetix2Form
         'menuItemCutGrob
         '
         Me.menuItemCutGrob.Index = 0
-        Me.menuItemCutGrob.Shortcut = System.Windows.Forms.Shortcut.CtrlX
         Me.menuItemCutGrob.Text = "Cu&t GROB"
         '
         'menuItemCopyGrob
         '
         Me.menuItemCopyGrob.Index = 1
-        Me.menuItemCopyGrob.Shortcut = System.Windows.Forms.Shortcut.CtrlC
         Me.menuItemCopyGrob.Text = "&Copy GROB"
         '
         'menuItemPasteGrob
         '
         Me.menuItemPasteGrob.Index = 2
-        Me.menuItemPasteGrob.Shortcut = System.Windows.Forms.Shortcut.CtrlV
         Me.menuItemPasteGrob.Text = "&Paste GROB"
         '
         'menuItemClearWorkSpace

@@ -599,7 +599,7 @@ Partial Public Class dradetix2Form
 		selectColor()
 	End Sub
 
-	Private Sub pictBoxVarEditorInsertColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxVarEditorInsertColor.Click
+	Private Sub pictBoxVarEditorInsertColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxVarEditorInsertColor.Click, MenuItem14.Click
 		' In the Lite edition, isLiteEdition returns True and nothing is inserted.
 		If isLiteEdition(True, "Lite Edition will not insert color code.") Then
 		Else

@@ -252,6 +252,7 @@ Public Function Search_Current_Var(ByVal searchtext As String) As Boolean
                 istart = vareditorinfo(cp_editor).searchIndx : istop = -1
             End If
             index = tempBox.Find(searchtext, istart, istop, gFindOptions)
+            If index <> -1 Then tempBox.Select(index, searchtext.Length)
 
             If index <> -1 Then
                 If gFindNew Then
