@@ -576,6 +576,8 @@ checklines:
 				If gvarEditorPage <> 0 Then
                     si = dradetix2frm.tabVarEditor.SelectedIndex
                     If si <> -1 Then
+                        ' Mono leaves hidden the page that moves into the closed page's place.
+                        dradetix2frm.tabVarEditor.TabPages(si).Show()
                         dradetix2frm.tabVarEditor.TabPages(si).Controls(0).Focus()
                     End If
                 End If

@@ -36,6 +36,8 @@ Public Sub Close_All_Vars()
         gFindNew = True
         'RedimPreserve vareditor_info
         ReDim Preserve vareditorinfo(gvarEditorPage - 1)
+        ' Mono leaves hidden a page kept open that moves into a closed page's place.
+        If gvarEditorPage <> 0 Then dradetix2frm.tabVarEditor.SelectedTab.Show()
     End If
 End Sub
 
