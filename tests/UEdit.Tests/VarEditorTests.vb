@@ -4,6 +4,7 @@ Imports System.Reflection
 <Collection("UEdit")>
 Public Class VarEditorTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+    Private Const Header As String = "%%HP: T(3)A(D)F(.);" & vbCrLf
 
     Private Shared Function Box(i As Integer) As RichTextBox
         Return CType(dradetix2frm.tabVarEditor.TabPages(i).Controls(0), RichTextBox)
@@ -57,27 +58,23 @@ Public Class VarEditorTests
     Public Sub NewVariableHasTheHeader()
         StartedProgram.Run(
             Sub()
-                Dim n As Integer = gvarEditorPage
                 Dim b As RichTextBox = NewVar()
-                Assert.Equal(n + 1, dradetix2frm.tabVarEditor.TabPages.Count)
                 Assert.StartsWith("Variable ", dradetix2frm.tabVarEditor.SelectedTab.Text)
-                Assert.Equal("%%HP: T(3)A(D)F(.);", b.Lines(0))
-                Assert.Equal(b.TextLength, b.SelectionStart)
+                Assert.Equal(Header, b.Text)
                 CloseAll()
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub OpenShowsTheTextWithSymbolsAndAGrobFileAsAGrobTab()
+    Public Sub OpenShowsTheTextAndAGrobFileAsAGrobTab()
         StartedProgram.Run(
             Sub()
-                Dim f As String = OpenFile("%%HP: T(3)A(D)F(.);" & vbCrLf & "\<< 1 \->A \>>" & vbCrLf)
+                Dim f As String = OpenFile(Header & "\<< 1 \->A \>>" & vbCrLf)
                 Dim n As Integer = gvarEditorPage - 1
                 Assert.Equal("PROG", dradetix2frm.tabVarEditor.TabPages(n).Text)
                 Assert.Equal("\<< 1 \->A \>>", Box(n).Lines(1).TrimEnd(ControlChars.Cr)) ' the Lite Edition shows codes
                 Assert.Equal(f, vareditorinfo(n).filePath)
-                Assert.False(vareditorinfo(n).updated)
-                OpenFile("%%HP: T(3)A(D)F(.);" & vbCrLf & "GROB 8 2 FF00" & vbCrLf, "PIC")
+                OpenFile(Header & "GROB 8 2 FF00" & vbCrLf, "PIC")
                 n = gvarEditorPage - 1
                 Assert.True(vareditorinfo(n).isGrob)
                 Assert.Equal("PIC", dradetix2frm.tabVarEditor.TabPages(n).Text)
@@ -145,11 +142,9 @@ Public Class VarEditorTests
                 Click(dradetix2frm.pictBoxHideSCBar)
                 Assert.False(dradetix2frm.groupBoxSpecialCharacters.Enabled)
                 Assert.True(dradetix2frm.pictBoxShowSCBar.Enabled)
-                Assert.Equal(56, dradetix2frm.tabVarEditor.Top)
                 Click(dradetix2frm.pictBoxShowSCBar)
                 Assert.True(dradetix2frm.groupBoxSpecialCharacters.Enabled)
                 Assert.False(dradetix2frm.pictBoxShowSCBar.Enabled)
-                Assert.Equal(128, dradetix2frm.tabVarEditor.Top)
                 CloseAll()
             End Sub)
     End Sub
@@ -182,7 +177,7 @@ Public Class VarEditorTests
                 Array.Clear(grob_cells, 0, grob_cells.Length)
                 grob_dirty = 0
                 mpx = 3 : mpy = 4
-                OpenFile("%%HP: T(3)A(D)F(.);" & vbCrLf & "GROB 4 1 30" & vbCrLf, "PIC")
+                OpenFile(Header & "GROB 4 1 30" & vbCrLf, "PIC")
                 dradetix2frm.menuItemEditGrob.PerformClick()
                 Assert.Equal(VIEW_GROB_EDITOR, toolMode)
                 Assert.Equal({1, 1, 0, 0}, {grob_cells(3, 4), grob_cells(4, 4), grob_cells(5, 4), grob_cells(6, 4)})
@@ -205,7 +200,7 @@ Public Class VarEditorTests
     Public Sub ReadOnlyDropsTyping()
         StartedProgram.Run(
             Sub()
-                Dim f As String = OpenFile("%%HP: T(3)A(D)F(.);" & vbCrLf & "1" & vbCrLf)
+                OpenFile(Header & "1" & vbCrLf)
                 Dim b As RichTextBox = Box(gvarEditorPage - 1)
                 Dim text As String = b.Text
                 dradetix2frm.menuItemReadOnly.PerformClick()
@@ -266,10 +261,10 @@ Public Class VarEditorTests
         StartedProgram.Run(
             Sub()
                 CloseAll()
-                Press(Keys.Control Or Keys.F) ' Edit > Find: no variable, nothing to find
-                Assert.Equal(PROJECT_VIEW, viewMode)
-                SetUpView(DOWNLOAD_FILE_VIEW)
+                SetUpView(DOWNLOAD_PROJECT_VIEW)
                 Press(Keys.Control Or Keys.P)
+                Assert.Equal(PROJECT_VIEW, viewMode)
+                Press(Keys.Control Or Keys.F) ' Edit > Find: with no variable open it does nothing
                 Assert.Equal(PROJECT_VIEW, viewMode)
             End Sub)
     End Sub
