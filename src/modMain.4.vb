@@ -36,6 +36,8 @@ Public Sub Close_All_Vars()
         gFindNew = True
         'RedimPreserve vareditor_info
         ReDim Preserve vareditorinfo(gvarEditorPage - 1)
+        ' Mono leaves hidden a page kept open that moves into a closed page's place.
+        If gvarEditorPage <> 0 Then dradetix2frm.tabVarEditor.SelectedTab.Show()
     End If
 End Sub
 
@@ -252,6 +254,7 @@ Public Function Search_Current_Var(ByVal searchtext As String) As Boolean
                 istart = vareditorinfo(cp_editor).searchIndx : istop = -1
             End If
             index = tempBox.Find(searchtext, istart, istop, gFindOptions)
+            If index <> -1 Then tempBox.Select(index, searchtext.Length)
 
             If index <> -1 Then
                 If gFindNew Then
