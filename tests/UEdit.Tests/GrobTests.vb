@@ -84,21 +84,6 @@ Public Class GrobTests
             End Sub)
     End Sub
 
-    ''' <summary>Runs body and answers the one modal box it opens with result, from a timer on this thread; returns the box's title.</summary>
-    Private Shared Function Answering(result As DialogResult, body As Action) As String
-        Dim title As String = Nothing
-        Using t As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal Then title = f.Text : t.Stop() : f.DialogResult = result : Exit For
-                                   Next
-                               End Sub
-            t.Start()
-            body()
-        End Using
-        Return title
-    End Function
-
     <Fact>
     Public Sub PenDrawsAndClearsInWidthOneAndThreeAndPasteMergesInEachMode()
         InGrobEditor(
@@ -294,30 +279,30 @@ Public Class GrobTests
         InGrobEditor(
             Sub(f)
                 SelectRegion(5, 5, 9, 8)
-                Assert.Equal("Draw Line/Box", Answering(DialogResult.No, Sub() Click(f.pictBoxDrawLineBox)))
+                Assert.Equal("Draw Line/Box", StartedProgram.Answering(DialogResult.No, Sub() Click(f.pictBoxDrawLineBox)))
                 Assert.Equal("#####/#...#/#...#/#####", Shown(5, 5, 5, 4))
                 SelectRegion(20, 5, 22, 6)
-                Answering(DialogResult.Yes, Sub() f.menuItemDrawLineBox.PerformClick())
+                StartedProgram.Answering(DialogResult.Yes, Sub() f.menuItemDrawLineBox.PerformClick())
                 Assert.Equal(".###./.###./.....", Shown(19, 5, 5, 3))
 
                 f.ColorDialogDRADETIX2.Color = Color.Orange
-                Answering(DialogResult.OK, Sub() Click(f.PictureBoxColorEdit))
+                StartedProgram.Answering(DialogResult.OK, Sub() Click(f.PictureBoxColorEdit))
                 Assert.Equal(Color.Orange.ToArgb(), dradetix2PenPixelOn.Color.ToArgb())
                 Assert.Equal(Color.Orange.ToArgb(), f.ButtonPixelColorEdit.BackColor.ToArgb())
                 SelectRegion(5, 5, 7, 6)
-                Assert.Equal("UEdit GROB Editor", Answering(DialogResult.OK, Sub() Click(f.pictBoxChangeColor)))
+                Assert.Equal("UEdit GROB Editor", StartedProgram.Answering(DialogResult.OK, Sub() Click(f.pictBoxChangeColor)))
                 Assert.Equal(Color.Orange.ToArgb(), grob_colors(6, 5).ToArgb())
                 Assert.Equal(Color.Black.ToArgb(), grob_colors(8, 5).ToArgb())
 
                 ' Lite Edition: the GROB is saved, its colours are not
                 Dim grob As String = Path.Combine(StartedProgram.TempFolder(), "grob2")
                 SelectRegion(5, 5, 9, 8)
-                Assert.Equal("Function not or partially available in Lite Edition", Answering(DialogResult.OK, Sub() Save_GrobData(grob)))
+                Assert.Equal("Function not or partially available in Lite Edition", StartedProgram.Answering(DialogResult.OK, Sub() Save_GrobData(grob)))
                 Assert.StartsWith(Header & "GROB 5 4 F1", File.ReadAllText(grob))
                 Assert.False(File.Exists(grob & ".pxc"))
 
                 pickx0 = 0
-                Assert.Equal("UEdit GROB Editor", Answering(DialogResult.OK, Sub() f.menuItemClearWorkSpace.PerformClick()))
+                Assert.Equal("UEdit GROB Editor", StartedProgram.Answering(DialogResult.OK, Sub() f.menuItemClearWorkSpace.PerformClick()))
                 Assert.DoesNotContain("#", Shown(1, 1, 131, 80))
             End Sub)
     End Sub

@@ -59,6 +59,25 @@ Public Class StartedProgram
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
+    ''' <summary>Runs body and answers every modal box it opens with result, from a timer on this thread; returns the first box's title.</summary>
+    Public Shared Function Answering(result As DialogResult, body As Action) As String
+        Dim title As String = Nothing
+        Using t As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Modal Then
+                                           If title Is Nothing Then title = f.Text
+                                           f.DialogResult = result
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            body()
+        End Using
+        Return title
+    End Function
+
     ''' <summary>A new empty folder under the temporary folder.</summary>
     Public Shared Function TempFolder() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "uedit-" & Guid.NewGuid().ToString("N"))

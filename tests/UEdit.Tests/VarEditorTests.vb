@@ -283,4 +283,52 @@ Public Class VarEditorTests
                 CloseAll()
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SaveAndSaveAllWriteCodesAndUpperCaseCommandsThatOpenBack()
+        StartedProgram.Run(
+            Sub()
+                Dim f As String = OpenFile(Header & "1" & vbCrLf)
+                Dim g As String = OpenFile(Header & "2" & vbCrLf, "PROG2")
+                Box(0).Text = Header & ChrW(171) & " dup swap ""dup"" " & ChrW(187)
+                vareditorinfo(0).updated = True
+                dradetix2frm.tabVarEditor.SelectedIndex = 0
+                Assert.Equal("Save Variable", StartedProgram.Answering(DialogResult.Yes, Sub() dradetix2frm.menuItemSaveVar.PerformClick()))
+                Dim saved As String = Header & "\<< DUP SWAP ""dup"" \>>"
+                Assert.Equal(saved, File.ReadAllText(f).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                Box(1).Text = Header & "drop"
+                vareditorinfo(1).updated = True
+                StartedProgram.Answering(DialogResult.Yes, Sub() Assert.True(Save_All_Vars()))
+                Assert.Equal(Header & "DROP", File.ReadAllText(g).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                CloseAll()
+                Open_Var(f)
+                Assert.Equal(saved, Box(0).Text.TrimEnd(ControlChars.Cr, ControlChars.Lf).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+                CloseAll()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InsertGrobCodeOfTheRegionAndLiteKeepsCodesAndColourCodeOut()
+        StartedProgram.Run(
+            Sub()
+                Dim b As RichTextBox = NewVar()
+                b.SelectionStart = b.TextLength
+                pickx0 = 1 : picky0 = 1 : pickx1 = 8 : picky1 = 1
+                For x As Integer = 1 To 8
+                    grob_cells(x, 1) = If(x <= 4, 1, 0)
+                Next
+                StartedProgram.Answering(DialogResult.OK, Sub() dradetix2frm.menuItemInsertGrob.PerformClick())
+                Assert.Contains("GROB 8 1 F0", b.Text)
+                Dim before As String = b.Text
+                Assert.Equal("Function not or partially available in Lite Edition", StartedProgram.Answering(DialogResult.OK, Sub() dradetix2frm.MenuItem14.PerformClick()))
+                Assert.Equal("Function not or partially available in Lite Edition", StartedProgram.Answering(DialogResult.OK, Sub() Click(dradetix2frm.pictBoxSCDisplaySym)))
+                Assert.Equal(before, b.Text)
+                Assert.True(dradetix2frm.pictBoxSCDisplaySym.Visible)
+                For x As Integer = 1 To 8
+                    grob_cells(x, 1) = 0
+                Next
+                pickx0 = 0
+                CloseAll()
+            End Sub)
+    End Sub
 End Class
