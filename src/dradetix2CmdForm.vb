@@ -18,8 +18,8 @@ Public Class dradetix2CmdForm
         newCmdResponse = _
         MessageBox.Show("Add '" & ncmfu0 & "' to the command and function list?", "Add Command/Function Name", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If newCmdResponse = Windows.Forms.DialogResult.OK Then
-            ' The scan starts at index 1, so index 0 is never compared against the new name.
-            For icmdstn = 1 To numCmdFuncNames - 1
+            ' Every entry, index 0 included, is compared against the new name.
+            For icmdstn = 0 To numCmdFuncNames - 1
                 If ncmfu0 = hp4xcmdlst(icmdstn) Then
                     MessageBox.Show("'" & ncmfu0 & "' is already in the list!", "Add Command/Function Name", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                     dradetix2CmdListfrm.buttonAddCommand.Enabled = False
