@@ -239,6 +239,7 @@ Partial Class dradetix2register
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(8, 19)
         Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.buttonRegister
         Me.ClientSize = New System.Drawing.Size(614, 701)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblOrder)
