@@ -3,8 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' The dialogs are opened through their real menu handlers. Those call ShowDialog, so each dialog
 ''' is disabled first: ShowDialog then throws before it shows anything, and the test shows the
-''' same form modeless and drives its controls. The boxes that Add and Revert ask first cannot be
-''' answered here, so those two are checked up to their box only.
+''' same form modeless and drives its controls; the boxes that Add and Revert ask are
+''' answered by StartedProgram.Answering.
 ''' </summary>
 <Collection("UEdit")>
 Public Class ToolsTests
@@ -38,8 +38,16 @@ Public Class ToolsTests
                 Assert.Equal(hp4xcmdlst.OrderBy(Function(s) s, StringComparer.Ordinal), shown.OrderBy(Function(s) s, StringComparer.Ordinal))
                 ' The array is sorted in reverse: "xor" is entry 0, the one the duplicate check missed.
                 Assert.Equal("xor", hp4xcmdlst(0))
-                frm.textboxCommand.Text = "mycmd"
+                frm.textboxCommand.Text = "xor"
                 Assert.True(frm.buttonAddCommand.Enabled)
+                StartedProgram.Answering(DialogResult.OK, Sub() frm.buttonAddCommand.PerformClick())
+                Assert.Equal(1, hp4xcmdlst.Count(Function(c) c = "xor"))
+                frm.textboxCommand.Text = "mycmd"
+                StartedProgram.Answering(DialogResult.OK, Sub() frm.buttonAddCommand.PerformClick())
+                Assert.Equal(hp4xcmdlst0.Length + 1, numCmdFuncNames)
+                Assert.Contains("mycmd", frm.listviewCommands.Items.Cast(Of ListViewItem)().Select(Function(it) it.Text))
+                StartedProgram.Answering(DialogResult.OK, Sub() frm.buttonRevert.PerformClick())
+                Assert.DoesNotContain("mycmd", hp4xcmdlst)
                 frm.textboxCommand.Text = ""
                 frm.buttonAddCommand.PerformClick() ' empty text: no box, Add goes off
                 Assert.False(frm.buttonAddCommand.Enabled)
