@@ -3,17 +3,6 @@ Imports System.Reflection
 ''' <summary>The GROB editor's jobs, through the work space's mouse events, the tool buttons and the menu (so through their Handles clauses).</summary>
 <Collection("UEdit")>
 Public Class GrobTests
-    Private Const Header As String = "%%HP: T(3)A(D)F(.);" & vbCrLf
-
-    ''' <summary>Raises a control's event through its protected On... method.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
-    Private Shared Sub Click(c As Control)
-        Raise(c, "OnClick", EventArgs.Empty)
-    End Sub
-
     ''' <summary>A mouse event on cell (x, y) of the work space (cells are 4 x 3 pixels).</summary>
     Private Shared Sub Mouse(method As String, x As Integer, y As Integer)
         Raise(dradetix2frm.pictBoxGrobWorkSpace, method, New MouseEventArgs(MouseButtons.Left, 1, (x - 1) * 4 + 1, (y - 1) * 3 + 1, 0))

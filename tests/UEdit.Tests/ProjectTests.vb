@@ -2,7 +2,6 @@
 ' "Remove ...?", "Clear history?") are never reached: the routines behind them are called with paths.
 <Collection("UEdit")>
 Public Class ProjectTests
-    Private Const Hdr As String = "%%HP: T(3)A(D)F(.);" & vbCrLf
     Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     <Fact>
@@ -16,7 +15,7 @@ Public Class ProjectTests
                 Assert.Equal({"PROGA", "PROGB"}, Names(0))
                 Assert.Equal({"PIC"}, Names(1))
                 Assert.Subset(New HashSet(Of String)({"PROGA", "PROGB", "PIC", "Project Grobs"}), Tabs())
-                File.WriteAllText(Path.Combine(dir, "PROGC"), Hdr & "<< 4 >>")
+                File.WriteAllText(Path.Combine(dir, "PROGC"), Header & "<< 4 >>")
                 Add_Var(dir, "PROGC")
                 Assert.True(SaveProject(False))
                 Assert.False(projectUpdated)
@@ -108,7 +107,7 @@ Public Class ProjectTests
                 Dim prj As String = Build(dir, "Demo")
                 Dim deep As String = Path.Combine(dir, "a", "b", "c")
                 Directory.CreateDirectory(deep)
-                File.WriteAllText(Path.Combine(deep, "DEEP"), Hdr & "<< 5 >>")
+                File.WriteAllText(Path.Combine(deep, "DEEP"), Header & "<< 5 >>")
                 Dim frm As dradetix2Form = dradetix2frm
                 Dim cm As ContextMenu = frm.listViewDRADETIX2.ContextMenu
                 frm.menuItemViewDownloadFile.PerformClick()
@@ -163,7 +162,7 @@ Public Class ProjectTests
                 Assert.True(prj_last_sent_date > Date.Now.AddMinutes(-1))
                 OpenProject(prj)
                 Threading.Thread.Sleep(1100) ' the .hp2 keeps whole seconds
-                File.WriteAllText(Path.Combine(dir, "PROGC"), Hdr & "<< 4 >>")
+                File.WriteAllText(Path.Combine(dir, "PROGC"), Header & "<< 4 >>")
                 Add_Var(dir, "PROGC")
                 SaveProject(False)
                 SetSendVarToHPOption()
@@ -171,7 +170,7 @@ Public Class ProjectTests
                 Assert.Equal({"PROGC"}, DragOut(dir))
                 SetSendVarToHPOption()
                 Dim calc As String = StartedProgram.TempFolder()
-                File.WriteAllText(Path.Combine(calc, "UP.hp"), Hdr & "<< 6 >>")
+                File.WriteAllText(Path.Combine(calc, "UP.hp"), Header & "<< 6 >>")
                 Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Path.Combine(calc, "UP.hp")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
                 frm.menuItemViewDownloadFile.PerformClick()
                 frm.treeViewDRADETIX2.SelectedNode = FolderNode(dir)
@@ -193,9 +192,9 @@ Public Class ProjectTests
                 Dim dir As String = StartedProgram.TempFolder()
                 Dim prj As String = Build(dir, "Demo")
                 OpenProject(prj)
-                File.WriteAllText(Path.Combine(dir, "PROGC"), Hdr & "<< 4 >>")
+                File.WriteAllText(Path.Combine(dir, "PROGC"), Header & "<< 4 >>")
                 Add_Var(dir, "PROGC")
-                File.WriteAllText(Path.Combine(dir, "a.txt"), Hdr)
+                File.WriteAllText(Path.Combine(dir, "a.txt"), Header)
                 Open_Var(Path.Combine(dir, "a.txt"))
                 varEditorColor = Color.FromArgb(255, 0, 0, 128)
                 grob_cells(5, 5) = 1
@@ -243,10 +242,6 @@ Public Class ProjectTests
         Return got.Select(Function(p) p.Substring(dir.Length + 1)).ToArray()
     End Function
 
-    Private Shared Sub Raise(ctrl As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, Flags).Invoke(ctrl, {e})
-    End Sub
-
     Private Shared Sub Popup(cm As ContextMenu)
         GetType(ContextMenu).GetMethod("OnPopup", Flags).Invoke(cm, {EventArgs.Empty})
     End Sub
@@ -266,9 +261,9 @@ Public Class ProjectTests
     ' Add_Var's answer "Yes" to "Add as GROB Variable?" (a MessageBox) would put it.
     Private Shared Function Build(dir As String, name As String) As String
         Directory.CreateDirectory(Path.Combine(dir, "sub"))
-        File.WriteAllText(Path.Combine(dir, "PROGA"), Hdr & "<< 1 2 + >>")
-        File.WriteAllText(Path.Combine(dir, "sub", "PROGB"), Hdr & "<< 3 >>")
-        File.WriteAllText(Path.Combine(dir, "PIC"), Hdr & "GROB 8 2 FF00")
+        File.WriteAllText(Path.Combine(dir, "PROGA"), Header & "<< 1 2 + >>")
+        File.WriteAllText(Path.Combine(dir, "sub", "PROGB"), Header & "<< 3 >>")
+        File.WriteAllText(Path.Combine(dir, "PIC"), Header & "GROB 8 2 FF00")
         Fresh()
         Add_Var(dir, "PROGA")
         Add_Var(Path.Combine(dir, "sub"), "PROGB")

@@ -86,6 +86,20 @@ Public Class StartedProgram
     End Function
 End Class
 
+''' <summary>What the tests share besides the started program.</summary>
+Public Module FormEvents
+    Public Const Header As String = "%%HP: T(3)A(D)F(.);" & vbCrLf
+
+    ''' <summary>Raises a control's event through its protected On... method.</summary>
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    Public Sub Click(c As Control)
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+End Module
+
 <CollectionDefinition("UEdit")>
 Public Class UEditCollection
     Implements ICollectionFixture(Of StartedProgram)

@@ -18,10 +18,6 @@ Public Class ToolsTests
         Assert.True(dialog.Visible)
     End Sub
 
-    Private Shared Sub ClickPicture(pict As PictureBox)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pict, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>The menus and Labels Code to Tool open My.Forms' default designer, not modMain's.</summary>
     Private Shared Function KeyLabelDesigner() As dradetix2KeyLabelDesigner
         Dim forms As Object = GetType(modMain).Assembly.GetType("UEdit.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
@@ -100,8 +96,8 @@ Public Class ToolsTests
                 Dim si As Integer = dradetix2frm.tabVarEditor.SelectedIndex
                 Dim rtb As RichTextBox = CType(dradetix2frm.tabVarEditor.TabPages(si).Controls(0), RichTextBox)
                 Try
-                    ClickPicture(dradetix2frm.pictBoxInsertKeyLabelsCode)
-                    ClickPicture(dradetix2frm.pictBoxInsertKeyLabelsOffCode)
+                    Click(dradetix2frm.pictBoxInsertKeyLabelsCode)
+                    Click(dradetix2frm.pictBoxInsertKeyLabelsOffCode)
                     Dim code As String = rtb.Lines.First(Function(l) l.StartsWith("@ZKEYLABELS "))
                     Assert.Matches("^@ZKEYLABELS 11 \d+ " & Color.Yellow.ToArgb() & " " & Color.Blue.ToArgb() & " 2 0 ""AB"" 15 ""X Y"" $", code)
                     Assert.Contains("@ZKEYLABELSOFF ", rtb.Lines)
@@ -110,7 +106,7 @@ Public Class ToolsTests
                     labelBackColor = Color.White
                     rtb.Select(rtb.Text.IndexOf(code), code.Length)
                     d = KeyLabelDesigner()
-                    OpenModeless(Sub() ClickPicture(dradetix2frm.pictBoxLabelsCodeToTool), d)
+                    OpenModeless(Sub() Click(dradetix2frm.pictBoxLabelsCodeToTool), d)
                     Assert.Equal("AB", d.TextBox1.Text)
                     Assert.Equal("X Y", d.TextBox59.Text)
                     Assert.Equal(Color.Yellow.ToArgb(), labelBackColor.ToArgb())

@@ -4,7 +4,6 @@ Imports System.Reflection
 <Collection("UEdit")>
 Public Class VarEditorTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-    Private Const Header As String = "%%HP: T(3)A(D)F(.);" & vbCrLf
 
     Private Shared Function Box(i As Integer) As RichTextBox
         Return CType(dradetix2frm.tabVarEditor.TabPages(i).Controls(0), RichTextBox)
@@ -40,10 +39,6 @@ Public Class VarEditorTests
         GetType(ContextMenu).GetMethod("OnPopup", Hidden).Invoke(box.ContextMenu, New Object() {EventArgs.Empty})
         Return box.ContextMenu
     End Function
-
-    Private Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", Hidden).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
 
     ''' <summary>Closes every tab without prompts (nothing is left edited or kept open).</summary>
     Private Shared Sub CloseAll()
