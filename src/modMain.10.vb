@@ -170,6 +170,15 @@ Partial Module modMain
 
             varEditorColor = System.Drawing.Color.FromArgb(alpha_col, red_col, green_col, blue_col)
 
+            ' The tabs reopened above were made before the font and colour were read: they get
+            ' them now, as changeVarEditorFont gives them to every open text tab.
+            For i = 0 To gvarEditorPage - 1
+                If Not vareditorinfo(i).isGrob Then
+                    dradetix2frm.tabVarEditor.TabPages(i).Controls(0).Font = varEditorFont
+                    dradetix2frm.tabVarEditor.TabPages(i).Controls(0).ForeColor = varEditorColor
+                End If
+            Next i
+
             ' A saved last project is reopened. Otherwise the recent-projects panel is set up only
             ' when the list is non-empty.
             If calcProject <> "" Then

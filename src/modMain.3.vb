@@ -554,7 +554,7 @@ checklines:
 		' proceeds. Closing by index honours the flag.
 		If Not sflag Then
 			si = dradetix2frm.tabVarEditor.SelectedIndex
-            vareditorinfo(si).keepOpenUntilClosedByCloseVar = FALSE
+            If si <> - 1 Then vareditorinfo(si).keepOpenUntilClosedByCloseVar = FALSE
         Else
 			si = indx
 		End If
@@ -569,6 +569,7 @@ checklines:
 				End If
                 gvarEditorPage = gvarEditorPage - 1
                 gFindSi = -1
+                gLastChangedEditorSi = -1
                 gFindNew = TRUE
                 ' With no tabs left this becomes ReDim (-1), leaving an empty array rather than
                 ' Nothing.

@@ -33,6 +33,7 @@ Public Sub Close_All_Vars()
         ' Editor indexes have shifted, so the saved find position is dropped and the next find
         ' starts afresh.
         gFindSi = -1
+        gLastChangedEditorSi = -1
         gFindNew = True
         'RedimPreserve vareditor_info
         ReDim Preserve vareditorinfo(gvarEditorPage - 1)

@@ -103,6 +103,60 @@ Public Class VarEditorTests
     End Sub
 
     <Fact>
+    Public Sub CloseVariableWithNothingOpenDoesNothing()
+        StartedProgram.Run(
+            Sub()
+                CloseAll()
+                dradetix2frm.menuItemCloseVariable.PerformClick()
+                Assert.Equal(0, gvarEditorPage)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoAndRedoAfterClosingTheLastEditedTabDoNothing()
+        StartedProgram.Run(
+            Sub()
+                CloseAll()
+                Dim kept As RichTextBox = NewVar()
+                NewVar().SelectedText = "temp"
+                vareditorinfo(1).updated = False
+                dradetix2frm.menuItemCloseVariable.PerformClick()
+                Dim text As String = kept.Text
+                dradetix2frm.menuItemVarEditorUndo.PerformClick()
+                dradetix2frm.menuItemVarEditorRedo.PerformClick()
+                Assert.Equal(text, kept.Text)
+                CloseAll()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VariablesReopenedAtStartTakeTheSavedFontAndColour()
+        StartedProgram.Run(
+            Sub()
+                CloseAll()
+                Dim font As Font = varEditorFont
+                OpenFile(Header & "1" & vbCrLf)
+                OpenFile(Header & "2" & vbCrLf, "PROG2")
+                varEditorFont = New Font("Courier New", 14, FontStyle.Bold)
+                varEditorColor = Color.Blue
+                Assert.True(LastSaveDradetix2())
+                CloseAll()
+                varEditorFont = Nothing
+                varEditorColor = Color.Black
+                GetApplicationInfo()
+                Assert.Equal(2, gvarEditorPage)
+                For i As Integer = 0 To 1
+                    Assert.Equal(14.0F, Box(i).Font.Size)
+                    Assert.True(Box(i).Font.Bold)
+                    Assert.Equal(Color.Blue.ToArgb(), Box(i).ForeColor.ToArgb())
+                Next
+                varEditorFont = font
+                varEditorColor = Color.Black
+                CloseAll()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CutCopyPasteUndoRedoByTheirShortcuts()
         StartedProgram.Run(
             Sub()
