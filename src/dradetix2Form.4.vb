@@ -390,8 +390,9 @@ Partial Public Class dradetix2Form
 
         End If
 
-        x = Get_cell_x(x)
-        y = Get_cell_y(y)
+        ' From the pointer itself: the move branch above has already turned x and y into cells.
+        x = Get_cell_x(e.X)
+        y = Get_cell_y(e.Y)
 
         ' The label shows 0-based cells, so cell (1,1) reads "{# 0d,# 0d}".
         If (x <> 0) And (y <> 0) Then

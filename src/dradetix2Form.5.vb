@@ -169,8 +169,8 @@ Partial Public Class dradetix2Form
                 dradetix2PenGrid, _
                 (pickx0 - 1) * 4, _
                 (picky0 - 1) * 3, _
-                (pickx1 - pickx0) * 4, _
-                (picky1 - picky0) * 3)
+                (pickx1 - pickx0 + 1) * 4, _
+                (picky1 - picky0 + 1) * 3)
             ' The selection follows the moved grob, and DrawGrob stays 3, so another drag moves it
             ' again.
             pickx0 = smvx0

@@ -191,6 +191,8 @@ Partial Public Class dradetix2Form
 					End Try
 				End If
 			Else
+				' As in project view, only an item that still has an updated page is sent.
+				updateFile = False
 				For Each lvivar In lvin
 					'Find file in temporary project that matches the varint the user is tring to send to the HP
 					For fndx = 0 To gvarEditorPage - 1
@@ -215,6 +217,8 @@ Partial Public Class dradetix2Form
 							End If
 						End If
 					Next
+					' The page may have been saved or set read only since the list was built.
+					If fndx = gvarEditorPage Then Continue For
 					'Save var assuming var is new in temp project
 					rtb = dradetix2frm.tabVarEditor.TabPages.Item(fndx).Controls.Item(0)
 					rtb.SaveFile(fn, RichTextBoxStreamType.PlainText)
@@ -223,6 +227,7 @@ Partial Public Class dradetix2Form
 					ReDim Preserve files(lvid)
 					files(lvid) = fn
 					lvid = lvid + 1
+					updateFile = True
 				Next
 			End If
 			If updateFile = True Then
@@ -239,9 +244,13 @@ Partial Public Class dradetix2Form
 						SetUpProjectViewNodes()
 					End If
 					If viewMode = 4 Then
-						'Change status of temporary variable to not updated
-						vareditorinfo(fndx).updated = False
-						dradetix2frm.tabVarEditor.TabPages.Item(fndx).ImageIndex = 3
+						'Change status of every temporary variable sent to not updated
+						For fndx = 0 To gvarEditorPage - 1
+							If Array.IndexOf(files, vareditorinfo(fndx).filePath) <> -1 Then
+								vareditorinfo(fndx).updated = False
+								dradetix2frm.tabVarEditor.TabPages.Item(fndx).ImageIndex = 3
+							End If
+						Next
 						'Redisplay folder contents keeping tab view
 						Display_File_Or_Project_View(Nothing)
 					End If

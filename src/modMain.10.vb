@@ -87,7 +87,7 @@ Partial Module modMain
                     If varPath <> "" Then
                         Open_Var(varPath)
                         If isReadOnly = True Then
-                            dradetix2frm.tabVarEditor.SelectedIndex = i
+                            dradetix2frm.tabVarEditor.SelectedIndex = gvarEditorPage - 1
                             Set_File_Read_Only()
                         End If
                         ' The flag goes to the entry at gvarEditorPage - 1, so this relies on the

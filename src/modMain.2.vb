@@ -78,15 +78,14 @@ Partial Module modMain
             spec_char(28) = "Π"
             spec_char(29) = "Ω"
             spec_char(30) = "∞"
-            ' Chr maps codes 128 to 255 through the current ANSI code page, unlike ChrW, so these
-            ' last entries depend on the system's code page.
-            spec_char(31) = Chr(171)
-            spec_char(32) = Chr(176)
-            spec_char(33) = Chr(181)
-            spec_char(34) = Chr(187)
-            spec_char(35) = Chr(215)
-            spec_char(36) = Chr(216)
-            spec_char(37) = Chr(247)
+            ' ChrW takes these codes as Unicode (Latin-1) characters, whatever the system's code page.
+            spec_char(31) = ChrW(171)
+            spec_char(32) = ChrW(176)
+            spec_char(33) = ChrW(181)
+            spec_char(34) = ChrW(187)
+            spec_char(35) = ChrW(215)
+            spec_char(36) = ChrW(216)
+            spec_char(37) = ChrW(247)
         End If
     End Sub
     Public Sub insertSpecialChar(ByVal indx As Integer)
@@ -175,6 +174,7 @@ Partial Module modMain
         Dim tpi As Integer
         tpi = dradetix2frm.tabVarEditor.SelectedIndex
         If tpi = -1 Then Exit Sub
+        If (vareditorinfo(tpi).isGrob) Then Exit Sub
         rtb = CType(dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0), RichTextBox)
         ' Now is converted to text implicitly under Option Strict Off, in the current culture's
         ' date and time format.
@@ -455,9 +455,10 @@ Partial Module modMain
             Exit Sub
         End If
 
-        ' A change counts as an edit only when the length differs from charCnt. charCnt is updated
-        ' last, so the next event compares against this text.
-        If (Not rtb.TextLength = vareditorinfo(selected_tpi).charCnt) Then
+        ' A change in the selected tab's own box is an edit, even of the same length (a character
+        ' typed over one selected). A change raised by another tab's box counts only when the
+        ' selected box's length differs from charCnt. charCnt is updated last.
+        If (Not rtb.TextLength = vareditorinfo(selected_tpi).charCnt) Or sender Is rtb Then
             vareditorinfo(selected_tpi).updated = True
             gLastChangedEditorSi = selected_tpi
             ' Tabs opened from the calculator get image 4 and switch the view to 4; other tabs get

@@ -418,8 +418,10 @@ Partial Module modMain
                                 line = " " & line
                             End If
                             line = line & " "
+                            ' Replace does not overlap, so "dup dup" needs a second pass for the name
+                            ' that shares its leading space with the one before.
                             For i As Integer = 0 To hp4xcmdlst.Length - 1
-                                line = line.Replace(" " & hp4xcmdlst(i) & " ", " " & UCase(hp4xcmdlst(i) & " "))
+                                line = line.Replace(" " & hp4xcmdlst(i) & " ", " " & UCase(hp4xcmdlst(i) & " ")).Replace(" " & hp4xcmdlst(i) & " ", " " & UCase(hp4xcmdlst(i) & " "))
                             Next
                             ' A line that already began with a blank had no space added, so only
                             ' the trailing pad is removed.

@@ -276,7 +276,8 @@ Public Function Search_Current_Var(ByVal searchtext As String) As Boolean
 
                 'found text here--set up for the next variable search history object
                 If (gFindOptions And Windows.Forms.RichTextBoxFinds.Reverse) = Windows.Forms.RichTextBoxFinds.Reverse Then
-                    vareditorinfo(cp_editor).searchIndx = index - 1
+                    ' The stop is exclusive, so a match that ends where this one begins still fits.
+                    vareditorinfo(cp_editor).searchIndx = index
                 Else
                     ' "abc" found at 10 gives a next start of 13, so the same match is not found
                     ' twice.
@@ -490,6 +491,7 @@ Public Sub SaveGrob()
 
 Error_Handler:
     MsgBox("Error in grob save operation!", MsgBoxStyle.Exclamation, "Save GROB Variable")
+    If addflag Then pickx0 = 0
     Exit Sub
 
 End Sub
@@ -511,6 +513,8 @@ Public Sub Save_GrobData(ByVal FileName As Object)
         Print(1, hstring)
     Catch
         MsgBox("Error saving User-RPL variable!", MsgBoxStyle.Exclamation, "Save GROB Variable")
+        ' SaveGrob's error handler stops the save there.
+        Throw
     Finally
         FileClose(1)
     End Try

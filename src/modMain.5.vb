@@ -251,17 +251,18 @@ Partial Module modMain
         Try
             ' "GROB " takes positions 1 to 5, so the width starts at position 6. For "GROB 10 3
             ' ..." this gives width 10 and height 3, and charpos is left on the first hex digit.
+            ' Each scan also stops at the end of the text, where the missing data is reported.
             charpos = 6
             Do
                 char1 = Mid(hpline, charpos, 1)
                 charpos += 1
-            Loop Until char1 = " "
+            Loop Until char1 = " " Or char1 = ""
             xbmp = CInt(Mid(hpline, 6, charpos - 6 - 1))
             startpos = charpos
             Do
                 char1 = Mid(hpline, charpos, 1)
                 charpos += 1
-            Loop Until char1 = " "
+            Loop Until char1 = " " Or char1 = ""
             ybmp = CInt(Mid(hpline, startpos, charpos - startpos - 1))
             If eflag = True Then
                 egrobhgt = ybmp

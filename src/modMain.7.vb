@@ -315,7 +315,8 @@ Partial Module modMain
                 projectName = Mid(saveName, 1, Len(saveName) - 4)
                 i = projectName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                 projectName = Mid(projectName, i, Len(projectName) - i + 1)
-                SaveProjectFile(saveName)
+                ' A file that could not be written leaves the project unsaved.
+                If Not SaveProjectFile(saveName) Then Exit Function
 
                 projectUpdated = False
                 SaveProjectDisplayStatus()
@@ -413,6 +414,8 @@ Partial Module modMain
             End If
         Catch
             MsgBox("Error opening User-RPL project!", MsgBoxStyle.Exclamation, "Update project data")
+            ' A project not read whole is not rewritten.
+            Exit Function
         Finally
             FileClose(1)
         End Try
@@ -533,6 +536,7 @@ Partial Module modMain
                     Write(1, var_edited_date_grob_support(lastSlash))
                 Next
             End If
+            SaveProjectFile = True
 
         Catch
             MsgBox("Error saving User-RPL project!", MsgBoxStyle.Exclamation, "Save Project")

@@ -158,6 +158,7 @@ Partial Module modMain
             fs.Close()
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Error opening HP calculator variable!", "Upload Variable", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            frtb.Dispose()
             Exit Sub
         End Try
         'Prepare to save to .txt file
@@ -166,7 +167,10 @@ Partial Module modMain
         If Dir(sv_file) <> "" Then
             answer = MessageBox.Show(sv_file + " already exists!" + vbCrLf + "OK to replace file?", _
                                      "Save File", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-            If answer = DialogResult.No Then Exit Sub
+            If answer = DialogResult.No Then
+                frtb.Dispose()
+                Exit Sub
+            End If
         End If
         frtb.SaveFile(sv_file, RichTextBoxStreamType.PlainText)
         frtb.Dispose()

@@ -129,6 +129,20 @@ Public Class GrobTests
                 Assert.Equal("../..", Shown(40, 10, 2, 2))
                 Assert.Equal("##/#.", Shown(50, 15, 2, 2))
                 Assert.Equal({50, 15, 51, 16}, {pickx0, picky0, pickx1, picky1})
+                ' one cell left and down: erasing the old outline leaves the new top edge (y 30, x 157..160)
+                Dim screen As Graphics = grobSpace
+                Dim drawn As New Bitmap(524, 240)
+                grobSpace = Graphics.FromImage(drawn)
+                Try
+                    SelectRegion(40, 10, 41, 11)
+                    f.menuItemMoveGrob.PerformClick()
+                    Press(41, 10, 40, 11)
+                    For x As Integer = 157 To 160
+                        Assert.Equal(Color.Black.ToArgb(), drawn.GetPixel(x, 30).ToArgb())
+                    Next
+                Finally
+                    grobSpace = screen
+                End Try
 
                 ' both axes, horizontal, vertical: a 2 x 2 region centres at cell 65 and row 40
                 For Each where As Point In {New Point(65, 40), New Point(65, 10), New Point(10, 40)}
@@ -259,6 +273,9 @@ Public Class GrobTests
 
                 File.WriteAllText(grob, Header & "GRUB 8 2 3008")
                 Assert.False(CheckIfGrob(grob))
+                ' a file that cannot be written is reported to SaveGrob
+                Dim missing As String = Path.Combine(grob & "-missing", "grob")
+                StartedProgram.Answering(DialogResult.OK, Sub() Assert.ThrowsAny(Of Exception)(Sub() Save_GrobData(missing)))
             End Sub)
     End Sub
 

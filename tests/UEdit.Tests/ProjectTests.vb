@@ -17,6 +17,11 @@ Public Class ProjectTests
                 Assert.Subset(New HashSet(Of String)({"PROGA", "PROGB", "PIC", "Project Grobs"}), Tabs())
                 File.WriteAllText(Path.Combine(dir, "PROGC"), Header & "<< 4 >>")
                 Add_Var(dir, "PROGC")
+                Dim saved As String = projectPath
+                projectPath = Path.Combine(dir, "missing", "Demo.hp2")
+                Assert.Equal("Save Project", StartedProgram.Answering(DialogResult.OK, Sub() Assert.False(SaveProject(False))))
+                Assert.True(projectUpdated)
+                projectPath = saved
                 Assert.True(SaveProject(False))
                 Assert.False(projectUpdated)
                 Fresh()
@@ -180,6 +185,22 @@ Public Class ProjectTests
                 Raise(frm.panelVarEditor, "OnDragDrop", drop)
                 Assert.Equal("UP", frm.tabVarEditor.SelectedTab.Text)
                 Assert.True(vareditorinfo(frm.tabVarEditor.SelectedIndex).fromCalc)
+                ' edited: the calculator view lists it, a drag sends it and marks it sent
+                Dim up As Integer = frm.tabVarEditor.SelectedIndex
+                CType(frm.tabVarEditor.SelectedTab.Controls(0), RichTextBox).SelectedText = "x"
+                Assert.Equal({"UP"}, ListNames())
+                Assert.Equal({"UP.hp"}, DragOut(calc))
+                Assert.False(vareditorinfo(up).updated)
+                ' set read only after an edit, the list still shows it and a drag sends nothing
+                CType(frm.tabVarEditor.SelectedTab.Controls(0), RichTextBox).SelectedText = "y"
+                StartedProgram.Answering(DialogResult.Yes, Sub() frm.menuItemReadOnly.PerformClick())
+                Assert.Equal({"UP"}, ListNames())
+                Assert.Null(DragOut(calc))
+                ' a project file that cannot be read whole is left as it is
+                Dim part As String = File.ReadAllText(prj).Substring(0, 30)
+                File.WriteAllText(prj, part)
+                Assert.Equal("Update project data", StartedProgram.Answering(DialogResult.OK, Sub() UpdateLastDownloadProjectFile(prj)))
+                Assert.Equal(part, File.ReadAllText(prj))
                 frm.menuItemViewProject.PerformClick()
                 Fresh()
             End Sub)
@@ -239,7 +260,7 @@ Public Class ProjectTests
         Application.DoEvents()
         RemoveHandler dradetix2frm.listViewDRADETIX2.QueryContinueDrag, drop
         target.Close()
-        Return got.Select(Function(p) p.Substring(dir.Length + 1)).ToArray()
+        Return got?.Select(Function(p) p.Substring(dir.Length + 1)).ToArray()
     End Function
 
     Private Shared Sub Popup(cm As ContextMenu)

@@ -214,6 +214,8 @@ Public Class VarEditorTests
                 Dim before As Integer = b.TextLength
                 Press(Keys.Control Or Keys.T)
                 Assert.InRange(CDate(b.Text.Substring(before)), Now.AddMinutes(-1), Now)
+                OpenFile(Header & "GROB 8 2 FF00" & vbCrLf, "PIC")
+                Press(Keys.Control Or Keys.T) ' a GROB tab takes no text
                 mpx = 0 : mpy = 0 : pickx0 = 0 : picky0 = 0 : pickx1 = 0 : picky1 = 0
                 CloseAll()
             End Sub)
@@ -238,6 +240,11 @@ Public Class VarEditorTests
                 dradetix2frm.menuItemDisplaySelectedGrob.PerformClick()
                 Assert.Equal(VIEW_GROB_EDITOR, toolMode)
                 Assert.Equal({1, 1, 0, 0}, {grob_cells(3, 10), grob_cells(10, 10), grob_cells(3, 11), grob_cells(10, 11)})
+                b.SelectedText = vbCrLf & "GROB 8 2"
+                b.Select(b.TextLength - 8, 8)
+                Dim clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew() ' no data after the height: reported at once
+                Assert.Equal("Display GROB", StartedProgram.Answering(DialogResult.OK, Sub() dradetix2frm.menuItemDisplaySelectedGrob.PerformClick()))
+                Assert.InRange(clock.ElapsedMilliseconds, 0, 3000)
                 Array.Clear(grob_cells, 0, grob_cells.Length)
                 grob_dirty = 0 : mpx = 0 : mpy = 0
                 SetToolView(VIEW_VAR_EDITOR)
@@ -259,6 +266,11 @@ Public Class VarEditorTests
                 Dim typed As RichTextBox = NewVar()
                 Type(typed, "x"c)
                 Assert.EndsWith("x", typed.Text)
+                vareditorinfo(gvarEditorPage - 1).updated = False
+                typed.Select(typed.TextLength - 1, 1)
+                Type(typed, "y"c) ' the same length
+                Assert.EndsWith("y", typed.Text)
+                Assert.True(vareditorinfo(gvarEditorPage - 1).updated)
                 CloseAll()
             End Sub)
     End Sub
@@ -301,6 +313,16 @@ Public Class VarEditorTests
                 find.chkBoxMatchWholeWord.Checked = False
                 find.radioButtonCurrentVar.Checked = True
                 Assert.Equal(RichTextBoxFinds.None, gFindOptions)
+                find.chkBoxSearchUp.Checked = True
+                Dim c As RichTextBox = NewVar()
+                c.SelectedText = vbCrLf & "abcabc"
+                Dim found As Integer = c.Text.Length
+                For i As Integer = 1 To 2 ' back to back
+                    found -= 3
+                    StartedProgram.Answering(DialogResult.OK, Sub() Press(Keys.F3))
+                    Assert.Equal({found, 3}, {c.SelectionStart, c.SelectionLength})
+                Next
+                find.chkBoxSearchUp.Checked = False
                 CloseAll()
             End Sub)
     End Sub
@@ -345,10 +367,10 @@ Public Class VarEditorTests
                 Assert.Equal("Save Variable", StartedProgram.Answering(DialogResult.Yes, Sub() dradetix2frm.menuItemSaveVar.PerformClick()))
                 Dim saved As String = Header & "\<< DUP SWAP ""dup"" \>>"
                 Assert.Equal(saved, File.ReadAllText(f).TrimEnd(ControlChars.Cr, ControlChars.Lf))
-                Box(1).Text = Header & "drop"
+                Box(1).Text = Header & "drop drop"
                 vareditorinfo(1).updated = True
                 StartedProgram.Answering(DialogResult.Yes, Sub() Assert.True(Save_All_Vars()))
-                Assert.Equal(Header & "DROP", File.ReadAllText(g).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                Assert.Equal(Header & "DROP DROP", File.ReadAllText(g).TrimEnd(ControlChars.Cr, ControlChars.Lf))
                 CloseAll()
                 Open_Var(f)
                 Assert.Equal(saved, Box(0).Text.TrimEnd(ControlChars.Cr, ControlChars.Lf).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
