@@ -187,12 +187,13 @@ Public Class ProjectTests
                 Assert.True(vareditorinfo(frm.tabVarEditor.SelectedIndex).fromCalc)
                 ' edited: the calculator view lists it, a drag sends it and marks it sent
                 Dim up As Integer = frm.tabVarEditor.SelectedIndex
-                CType(frm.tabVarEditor.SelectedTab.Controls(0), RichTextBox).SelectedText = "x"
+                Dim upBox As RichTextBox = CType(frm.tabVarEditor.SelectedTab.Controls(0), RichTextBox)
+                upBox.SelectedText = "x"
                 Assert.Equal({"UP"}, ListNames())
                 Assert.Equal({"UP.hp"}, DragOut(calc))
                 Assert.False(vareditorinfo(up).updated)
                 ' set read only after an edit, the list still shows it and a drag sends nothing
-                CType(frm.tabVarEditor.SelectedTab.Controls(0), RichTextBox).SelectedText = "y"
+                upBox.SelectedText = "y"
                 StartedProgram.Answering(DialogResult.Yes, Sub() frm.menuItemReadOnly.PerformClick())
                 Assert.Equal({"UP"}, ListNames())
                 Assert.Null(DragOut(calc))
