@@ -89,7 +89,6 @@ Partial Module modMain
         End If
     End Sub
     Public Sub insertSpecialChar(ByVal indx As Integer)
-        Dim rtbc As Control
         Dim rtb As RichTextBox
         Dim tpi As Integer
         tpi = dradetix2frm.tabVarEditor.SelectedIndex
@@ -98,8 +97,7 @@ Partial Module modMain
 
         ' The first control of a text tab is its RichTextBox. indx must be 0 to 37. Grob tabs and
         ' read-only tabs are left unchanged.
-        rtbc = dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0)
-        rtb = CType(rtbc, RichTextBox)
+        rtb = CType(dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0), RichTextBox)
         rtb.SelectedText = spec_char(indx)
     End Sub
     Public Sub Insert_Select_Point()
@@ -182,12 +180,10 @@ Partial Module modMain
     End Sub
     Public Sub richtextboxKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Dim tpi As Integer
-        Dim rtbc As Control
         Dim rtb As RichTextBox
 
         tpi = dradetix2frm.tabVarEditor.SelectedIndex
-        rtbc = dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0)
-        rtb = CType(rtbc, RichTextBox)
+        rtb = CType(dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0), RichTextBox)
         If e.KeyCode = Keys.Tab Then
             ' Tab inserts four spaces at the caret.
             rtb.SelectedText = "    "
@@ -247,12 +243,11 @@ Partial Module modMain
         End Select
     End Sub
     Public Sub contextmenuPopupEventHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim menuItemReadOnly As MenuItem
+        Dim clonedItem As MenuItem
         Dim menuItemKeepOpen As MenuItem
         Dim tpi As Integer
         Dim pb As Windows.Forms.PictureBox
         Dim contxtmnu As Windows.Forms.ContextMenu
-        Dim rtbc As Control
         Dim rtb As RichTextBox
         Dim tmpcontextmenu As ContextMenu
 
@@ -263,8 +258,7 @@ Partial Module modMain
 
         If (Not vareditorinfo(tpi).isGrob) Then 'text variable
 
-            rtbc = dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0)
-            rtb = CType(rtbc, RichTextBox)
+            rtb = CType(dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0), RichTextBox)
             tmpcontextmenu = rtb.ContextMenu
 
             ' The menu is cleared and rebuilt on every popup, so its check marks and entries
@@ -273,8 +267,8 @@ Partial Module modMain
 
             ' Entries are clones of the main form's menu items, so the context menu offers the
             ' same commands.
-            menuItemReadOnly = dradetix2frm.menuItemReadOnly.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemReadOnly.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
             menuItemKeepOpen = New MenuItem()
             menuItemKeepOpen.Text = "&Keep Variable Open"
@@ -287,26 +281,26 @@ Partial Module modMain
             AddHandler menuItemKeepOpen.Click, AddressOf keepOpenMenuItem_Click
             tmpcontextmenu.MenuItems.Add(menuItemKeepOpen)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorCut.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorCut.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorCopy.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorCopy.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorPaste.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorPaste.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorUndo.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorUndo.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorRedo.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorRedo.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemFind.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemFind.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemInsertFile.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemInsertFile.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
             Dim menuItemTypingAid As MenuItem
             Dim menuItemTypingAidSM As MenuItem
@@ -362,41 +356,40 @@ Partial Module modMain
 
             tmpcontextmenu.MenuItems.Add(menuItemTypingAid)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorInsertSelPoint.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorInsertSelPoint.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorDrawLineBox.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorDrawLineBox.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemVarEditorPaintBlankBox.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemVarEditorPaintBlankBox.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemInsertGrob.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemInsertGrob.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemDisplaySelectedGrob.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemDisplaySelectedGrob.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemCloseVariable.CloneMenu()
-            tmpcontextmenu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemCloseVariable.CloneMenu()
+            tmpcontextmenu.MenuItems.Add(clonedItem)
 
 
         Else ' the variable is a grob
 
-            rtbc = dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0)
-            pb = CType(rtbc, Windows.Forms.PictureBox)
+            pb = CType(dradetix2frm.tabVarEditor.TabPages(tpi).Controls.Item(0), Windows.Forms.PictureBox)
             contxtmnu = pb.ContextMenu
 
             contxtmnu.MenuItems.Clear()
 
-            menuItemReadOnly = dradetix2frm.menuItemReadOnly.CloneMenu()
-            contxtmnu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemReadOnly.CloneMenu()
+            contxtmnu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemEditGrob.CloneMenu()
-            contxtmnu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemEditGrob.CloneMenu()
+            contxtmnu.MenuItems.Add(clonedItem)
 
-            menuItemReadOnly = dradetix2frm.menuItemCloseVariable.CloneMenu()
-            contxtmnu.MenuItems.Add(menuItemReadOnly)
+            clonedItem = dradetix2frm.menuItemCloseVariable.CloneMenu()
+            contxtmnu.MenuItems.Add(clonedItem)
 
         End If
 
@@ -404,7 +397,6 @@ Partial Module modMain
 
     Public Sub changeVarEditorFont()
 
-        Dim rtbc As Control
         Dim rtb As RichTextBox
         Dim ax As Integer
 
@@ -425,8 +417,7 @@ Partial Module modMain
 
                     If Not (vareditorinfo(ax).isGrob) Then 'text variable
 
-                        rtbc = dradetix2frm.tabVarEditor.TabPages(ax).Controls.Item(0)
-                        rtb = CType(rtbc, RichTextBox)
+                        rtb = CType(dradetix2frm.tabVarEditor.TabPages(ax).Controls.Item(0), RichTextBox)
                         rtb.Font = varEditorFont
                         rtb.ForeColor = varEditorColor
 
@@ -440,13 +431,11 @@ Partial Module modMain
     Public Sub richtextboxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim selected_tpi As Integer
         Dim rtb As RichTextBox
-        Dim rtbc As Control
 
         selected_tpi = dradetix2frm.tabVarEditor.SelectedIndex
         If vareditorinfo(selected_tpi).isGrob Then Exit Sub
 
-        rtbc = dradetix2frm.tabVarEditor.TabPages(selected_tpi).Controls.Item(0)
-        rtb = CType(rtbc, RichTextBox)
+        rtb = CType(dradetix2frm.tabVarEditor.TabPages(selected_tpi).Controls.Item(0), RichTextBox)
 
         ' While symbols are switched between the two spellings, only the count is resynced, so the
         ' conversion does not mark the tab as modified.
@@ -461,7 +450,7 @@ Partial Module modMain
         If (Not rtb.TextLength = vareditorinfo(selected_tpi).charCnt) Or sender Is rtb Then
             vareditorinfo(selected_tpi).updated = True
             gLastChangedEditorSi = selected_tpi
-            ' Tabs opened from the calculator get image 4 and switch the view to 4; other tabs get
+            ' Tabs opened from the calculator get image 4 and switch to the from-calculator view; other tabs get
             ' image 1.
             If Not vareditorinfo(selected_tpi).fromCalc Then
                 dradetix2frm.tabVarEditor.TabPages(selected_tpi).ImageIndex = 1 'red dot
@@ -469,7 +458,7 @@ Partial Module modMain
                 dradetix2frm.tabVarEditor.TabPages(selected_tpi).ImageIndex = 4
             End If
             If vareditorinfo(selected_tpi).fromCalc Then
-                SetUpView(4)
+                SetUpView(DOWNLOAD_FILE_FROM_CALC_VIEW)
             End If
             vareditorinfo(selected_tpi).charCnt = rtb.TextLength
         End If
@@ -478,13 +467,13 @@ Partial Module modMain
     Public Sub richtextboxDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
 
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
-            ' File drops are refused while dropDataSource is 1, unless viewMode is 2. In viewMode
-            ' 4 an accepted drop resets the source to 0.
-            If (dropDataSource = 1) And (Not (viewMode = 2)) Then
+            ' File drops are refused while dropDataSource is 1, unless in the download file view.
+            ' In the from-calculator view an accepted drop resets the source to 0.
+            If (dropDataSource = 1) And (Not (viewMode = DOWNLOAD_FILE_VIEW)) Then
                 e.Effect = System.Windows.Forms.DragDropEffects.None
             Else
                 e.Effect = System.Windows.Forms.DragDropEffects.All
-                If (viewMode = 4) Then
+                If (viewMode = DOWNLOAD_FILE_FROM_CALC_VIEW) Then
                     dropDataSource = 0
                 End If
             End If
@@ -517,18 +506,18 @@ Partial Module modMain
     End Sub
     Public Sub Display_Project_Grob_Portfolio()
         Dim ipict As Integer
-        Dim kgrobname As String
+        Dim grobFilePath As String
         Dim grobname_lbl As Label
         Dim path_lbl As Label
         Dim pb As PictureBox
-        Dim new_pict As Integer
+        Dim gridColumn As Integer
         Dim gx As Integer
         Dim gy As Integer
         Dim ngcnt As Integer
         Dim tp As TabPage
 
         ' delete the existing project grobs, if any
-        SetToolView(1)
+        SetToolView(VIEW_VAR_EDITOR)
         ' The portfolio tab is found only by its title, and only the first match is closed before
         ' a new one is built.
         For i As Integer = 0 To gvarEditorPage - 1
@@ -567,7 +556,7 @@ Partial Module modMain
             gFindSi = -1
             gFindNew = True
 
-            new_pict = 0
+            gridColumn = 0
             ngcnt = 0
             If num_var_grob Then 'at least one grob file
                 ' The name and path arrays are read from index 1 to num_var_grob, so entry 0 is
@@ -578,13 +567,13 @@ Partial Module modMain
                     path_lbl = New Label
                     pb.Width = 133 : pb.Height = 82
                     ' Three pictures per row. ngcnt \ 3 is the row, with rows 120 px apart, and
-                    ' new_pict cycles 0, 1, 2 for columns 230 px apart. Both counters carry on
+                    ' gridColumn cycles 0, 1, 2 for columns 230 px apart. Both counters carry on
                     ' into the second loop.
                     pb.Top = (ngcnt \ 3) * 120 + tp.Top
-                    pb.Left = new_pict * 230 + tp.Left + 10
+                    pb.Left = gridColumn * 230 + tp.Left + 10
                     ngcnt = ngcnt + 1
-                    new_pict = new_pict + 1
-                    If (new_pict = 3) Then new_pict = 0
+                    gridColumn = gridColumn + 1
+                    If (gridColumn = 3) Then gridColumn = 0
                     pb.BorderStyle = BorderStyle.FixedSingle
                     path_lbl.Top = pb.Top + pb.Height + 3 : path_lbl.Left = pb.Left
                     path_lbl.Width = 120 : path_lbl.Height = 16
@@ -593,25 +582,25 @@ Partial Module modMain
                     tp.Controls.Add(pb)
                     tp.Controls.Add(grobname_lbl)
                     tp.Controls.Add(path_lbl)
-                    kgrobname = var_path_grob(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob(ipict)
+                    grobFilePath = var_path_grob(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob(ipict)
                     path_lbl.Text = " " & var_name_grob(ipict)
 
                     'erase array of pixels in the actible harware grob image display 
-                    For gy = 1 To 80
-                        For gx = 1 To 131
+                    For gy = 1 To GRID_Y_CELL
+                        For gx = 1 To GRID_X_CELL
                             egrob_cells(gx, gy) = 0 'initially all white
                         Next gx
                     Next gy
 
                     ' egrob_cells is shared and was zeroed over 131 by 80 just before, so no
                     ' pixels of the previous grob remain when this one is read.
-                    Read_GrobData(kgrobname, True)
+                    Read_GrobData(grobFilePath, True)
 
                     ' Each entry adds exactly three controls to tp, picture box first, so (ngcnt -
                     ' 1) * 3 is the index of this entry's picture box in tp.Controls. With four
                     ' grobs already shown, the fifth picture is at index 12. Keep the add order
                     ' and the count in step with this argument.
-                    Display_Grob_Var(kgrobname, False, (ngcnt - 1) * 3, True)
+                    Display_Grob_Var(grobFilePath, False, (ngcnt - 1) * 3, True)
                 Next ipict
             End If
             If num_var_grob_ref Then
@@ -621,10 +610,10 @@ Partial Module modMain
                     path_lbl = New Label
                     pb.Width = 133 : pb.Height = 82
                     pb.Top = (ngcnt \ 3) * 120 + tp.Top
-                    pb.Left = new_pict * 230 + tp.Left + 10
+                    pb.Left = gridColumn * 230 + tp.Left + 10
                     ngcnt = ngcnt + 1
-                    new_pict = new_pict + 1
-                    If (new_pict = 3) Then new_pict = 0
+                    gridColumn = gridColumn + 1
+                    If (gridColumn = 3) Then gridColumn = 0
                     pb.BorderStyle = BorderStyle.FixedSingle
                     path_lbl.Top = pb.Top + pb.Height + 10 : path_lbl.Left = pb.Left
                     path_lbl.Width = 120 : path_lbl.Height = 16
@@ -633,21 +622,21 @@ Partial Module modMain
                     tp.Controls.Add(pb)
                     tp.Controls.Add(grobname_lbl)
                     tp.Controls.Add(path_lbl)
-                    kgrobname = var_path_grob_support(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob_support(ipict)
+                    grobFilePath = var_path_grob_support(ipict) & IO.Path.DirectorySeparatorChar & var_name_grob_support(ipict)
                     path_lbl.Text = " " & var_name_grob_support(ipict)
 
                     'erase array of pixels in the actible harware grob image display 
-                    For gy = 1 To 80
-                        For gx = 1 To 131
+                    For gy = 1 To GRID_Y_CELL
+                        For gx = 1 To GRID_X_CELL
                             egrob_cells(gx, gy) = 0 'initially all white
                         Next gx
                     Next gy
 
-                    Read_GrobData(kgrobname, True)
+                    Read_GrobData(grobFilePath, True)
 
                     ' ngcnt carries on from the first loop, so referenced grobs follow the project
                     ' grobs in the same grid and the same control indexing.
-                    Display_Grob_Var(kgrobname, False, (ngcnt - 1) * 3, True)
+                    Display_Grob_Var(grobFilePath, False, (ngcnt - 1) * 3, True)
                 Next ipict
             End If
 
@@ -701,6 +690,6 @@ Partial Module modMain
         gvarEditorPage = gvarEditorPage + 1
         gFindSi = -1
         gFindNew = True
-        SetToolView(1)
+        SetToolView(VIEW_VAR_EDITOR)
     End Sub
 End Module

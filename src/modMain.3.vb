@@ -40,12 +40,12 @@ Partial Module modMain
         TP1.Controls.Add(tbox)
         TP1.ImageIndex = 0
         vareditorinfo(gvarEditorPage).charCnt = tbox.TextLength
-        vareditorinfo(gvarEditorPage).updated = FALSE
+        vareditorinfo(gvarEditorPage).updated = False
         vareditorinfo(gvarEditorPage).filePath = ""
         vareditorinfo(gvarEditorPage).searchIndx = -1
-        vareditorinfo(gvarEditorPage).isGrob = FALSE
-        vareditorinfo(gvarEditorPage).isReadOnly = FALSE
-        vareditorinfo(gvarEditorPage).keepOpenUntilClosedByCloseVar = FALSE
+        vareditorinfo(gvarEditorPage).isGrob = False
+        vareditorinfo(gvarEditorPage).isReadOnly = False
+        vareditorinfo(gvarEditorPage).keepOpenUntilClosedByCloseVar = False
         AddHandler tbox.TextChanged, AddressOf richtextboxTextChanged
         AddHandler tbox.KeyDown, AddressOf richtextboxKeyDown
         AddHandler tbox.DragEnter, AddressOf richtextboxDragEnter
@@ -55,8 +55,8 @@ Partial Module modMain
         dradetix2frm.tabVarEditor.SelectedIndex = gvarEditorPage
         gvarEditorPage = gvarEditorPage + 1
         gFindSi = -1
-        gFindNew = TRUE
-        SetToolView(1)
+        gFindNew = True
+        SetToolView(VIEW_VAR_EDITOR)
         tbox.Focus()
     End Sub
 	Public Sub Cut_Var()
@@ -95,7 +95,7 @@ Partial Module modMain
 			If Not vareditorinfo(si).isGrob Then
                 tboxx = dradetix2frm.tabVarEditor.TabPages(si).Controls(0)
                 ' The flag is True only while the whole text is being rewritten here.
-                gChangeAsciiSym = TRUE
+                gChangeAsciiSym = True
                 ' With symbol display enabled, the text goes to plain ASCII. Otherwise it goes to
                 ' symbols.
                 If dradetix2frm.pictBoxSCDisplaySym.Enabled Then
@@ -103,7 +103,7 @@ Partial Module modMain
                 Else
                     tboxx.Text = textAsciiToSym(tboxx.Text)
                 End If
-                gChangeAsciiSym = FALSE
+                gChangeAsciiSym = False
 			End If
 		End If
 	End Sub
@@ -154,16 +154,14 @@ Partial Module modMain
 	End Sub
 
     Public Sub Open_Var(ByVal fn As String)
-        Dim folder_name As String
-        Dim filen As String
-        Dim tmp_folder1 As String
+        Dim varName As String
         Dim fs As FileStream
         Dim i As Integer
-        Dim found As Boolean
+        Dim notYetOpen As Boolean
         Dim rf As RichTextBox
-        found = True
+        notYetOpen = True
         Dim grobfile As Boolean
-        grobfile = FALSE
+        grobfile = False
         If fn = "" Then
             dradetix2frm.OpenFileDialogHP4XVar.FileName = ""
             dradetix2frm.OpenFileDialogHP4XVar.Filter = "User-RPL Variables (*)|*"
@@ -172,53 +170,52 @@ Partial Module modMain
             fn = dradetix2frm.OpenFileDialogHP4XVar.FileName
         End If
         If fn <> "" Then
-            tmp_folder1 = fn
-            folder_name = tmp_folder1
+            varName = fn
             If gvarEditorPage <> 0 Then
                 Dim j As Integer
                 For j = 0 To gvarEditorPage - 1
                     ' Paths compare case-insensitively. An already open file only has its tab
                     ' selected and is not loaded twice.
-                    If UCase(vareditorinfo(j).filePath) = UCase(folder_name) Then
-                        found = FALSE
-                        SetToolView(1)
+                    If UCase(vareditorinfo(j).filePath) = UCase(fn) Then
+                        notYetOpen = False
+                        SetToolView(VIEW_VAR_EDITOR)
                         dradetix2frm.tabVarEditor.SelectedIndex = j
                         Exit For
                     End If
                 Next
             End If
-            If found Then
+            If notYetOpen Then
                 Try
-                    If CheckIfGrob(tmp_folder1) Then
+                    If CheckIfGrob(fn) Then
                         New_Var_Grob()
                         ' New_Var_Grob is expected to have appended exactly one entry, so
                         ' gvarEditorPage - 1 is the new tab.
-                        vareditorinfo(gvarEditorPage - 1).isGrob = TRUE
-                        grobfile = TRUE
+                        vareditorinfo(gvarEditorPage - 1).isGrob = True
+                        grobfile = True
                     Else
-                        New_Var(FALSE)
-                        vareditorinfo(gvarEditorPage - 1).isGrob = FALSE
-                        fs = New FileStream(tmp_folder1, IO.FileMode.Open)
+                        New_Var(False)
+                        vareditorinfo(gvarEditorPage - 1).isGrob = False
+                        fs = New FileStream(fn, IO.FileMode.Open)
                     End If
                     ' Mid is 1-based, so +1 converts from LastIndexOf's 0-based index and +1 more
                     ' skips the backslash. "C:\a\PROG.hp": LastIndexOf=4, i=6, result "PROG.hp".
                     ' With no backslash i=1 and the whole name is kept.
-                    i = tmp_folder1.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
-                    tmp_folder1 = Mid(tmp_folder1, i, Len(tmp_folder1) - i + 1)
-                    If Len(tmp_folder1) >= 3 Then
+                    i = varName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
+                    varName = Mid(varName, i, Len(varName) - i + 1)
+                    If Len(varName) >= 3 Then
                         ' The suffix match is case-sensitive, so ".HP" or ".TXT" stays in the tab
                         ' title.
-                        If Mid(tmp_folder1, Len(tmp_folder1) - 2, 3) = ".hp" Then
-                            tmp_folder1 = Mid(tmp_folder1, 1, Len(tmp_folder1) - 3)
-                        ElseIf Len(tmp_folder1) >= 4 Then
-                            If Mid(tmp_folder1, Len(tmp_folder1) - 3, 4) = ".txt" Then
-                                tmp_folder1 = Mid(tmp_folder1, 1, Len(tmp_folder1) - 4)
+                        If Mid(varName, Len(varName) - 2, 3) = ".hp" Then
+                            varName = Mid(varName, 1, Len(varName) - 3)
+                        ElseIf Len(varName) >= 4 Then
+                            If Mid(varName, Len(varName) - 3, 4) = ".txt" Then
+                                varName = Mid(varName, 1, Len(varName) - 4)
                             End If
                         End If
                     End If
-                    dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).Text = tmp_folder1
+                    dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).Text = varName
                     If grobfile Then
-                        Display_Grob_Var(folder_name, True, 0, True)
+                        Display_Grob_Var(fn, True, 0, True)
                     Else
                         rf = dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).Controls(0)
                         rf.LoadFile(fs, RichTextBoxStreamType.PlainText)
@@ -228,8 +225,8 @@ Partial Module modMain
                         fs.Close()
                         vareditorinfo(gvarEditorPage - 1).charCnt = rf.TextLength
                     End If
-                    vareditorinfo(gvarEditorPage - 1).updated = FALSE
-                    vareditorinfo(gvarEditorPage - 1).filePath = folder_name
+                    vareditorinfo(gvarEditorPage - 1).updated = False
+                    vareditorinfo(gvarEditorPage - 1).filePath = fn
                     If openCalVar Then
                         dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).ImageIndex = 3
                         vareditorinfo(gvarEditorPage - 1).fromCalc = True
@@ -237,7 +234,7 @@ Partial Module modMain
                         dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).ImageIndex = 0
                         vareditorinfo(gvarEditorPage - 1).fromCalc = False
                     End If
-                    dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).ToolTipText = folder_name
+                    dradetix2frm.tabVarEditor.TabPages(gvarEditorPage - 1).ToolTipText = fn
                 Catch ex As Exception
                     MsgBox("Error opening User-RPL variable!", MsgBoxStyle.Exclamation, "Open Variable")
                 End Try
@@ -255,7 +252,7 @@ Partial Module modMain
 		Dim fname As String
 		Dim tmpfn As String
 		Dim ccndx As Integer
-		Dim gg As Object
+		Dim answer As Object
 		Dim numblanks As Integer
         Dim sploc As Integer
         Dim jj As Integer
@@ -263,7 +260,7 @@ Partial Module modMain
 
         ' True means the caller may go on: saved, answered No, or read-only. Cancel, an empty save
         ' dialog and grob tabs return False.
-        Save_Var = FALSE
+        Save_Var = False
 
         si = dradetix2frm.tabVarEditor.SelectedIndex
         If si <> -1 Then
@@ -274,17 +271,17 @@ Partial Module modMain
                 End If
                 filenm = vareditorinfo(si).filePath
                 If filenm = "" Then
-                    gg = MessageBox.Show("Save current variable?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                    answer = MessageBox.Show("Save current variable?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Else
                     ii = filenm.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
                     filenm = Mid(filenm, ii, Len(filenm) - ii + 1)
-                    gg = MessageBox.Show("Save '" & filenm & "'?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                    answer = MessageBox.Show("Save '" & filenm & "'?", "Save Variable", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 End If
-                If gg = System.Windows.Forms.DialogResult.No Then
+                If answer = System.Windows.Forms.DialogResult.No Then
                     Save_Var = True
                     Exit Function
                 End If
-                If gg = System.Windows.Forms.DialogResult.Cancel Then
+                If answer = System.Windows.Forms.DialogResult.Cancel Then
                     Save_Var = False
                     Exit Function
                 End If
@@ -312,11 +309,9 @@ Partial Module modMain
                     ccndx = tboxx.SelectionStart
                     tboxx.SelectionStart = 0
                     Save_Var = True
-                    Dim s As String
-                    s = tboxx.Text
                     ' Symbols become plain text before writing. The file is then read back line by
                     ' line through file number 1 and rewritten with command names upper-cased.
-                    tboxx.Text = textSymToAscii(s)
+                    tboxx.Text = textSymToAscii(tboxx.Text)
                     tboxx.SaveFile(filen, RichTextBoxStreamType.PlainText)
                     Dim saveAll As String
                     FileOpen(1, filen, OpenMode.Input)
@@ -334,7 +329,7 @@ Partial Module modMain
                         SortHP4xCmdLstInReverseOrder()
                     End If
 
-                    Dim cmp_lines(), hp4xcmdlst_each_line() As String
+                    Dim splitParts(), lineTokens() As String
                     Dim ni1, ni2 As Integer
                     Dim q1 As Integer
                     Dim afterquote As Boolean
@@ -359,43 +354,43 @@ Partial Module modMain
                             ' Splitting on single spaces and dropping empty tokens collapses
                             ' interior runs of blanks to one. Only the leading blanks are counted
                             ' and restored.
-                            cmp_lines = linel.Split(New [Char]() {" ", CChar(vbCr), CChar(vbLf)})
+                            splitParts = linel.Split(New [Char]() {" ", CChar(vbCr), CChar(vbLf)})
                             ni2 = 0
-                            For ni1 = 0 To cmp_lines.Length - 1
-                                If Not cmp_lines(ni1).TrimEnd(New [Char]() {}) = "" Then
-                                    ReDim Preserve hp4xcmdlst_each_line(ni2)
-                                    hp4xcmdlst_each_line(ni2) = cmp_lines(ni1)
+                            For ni1 = 0 To splitParts.Length - 1
+                                If Not splitParts(ni1).TrimEnd() = "" Then
+                                    ReDim Preserve lineTokens(ni2)
+                                    lineTokens(ni2) = splitParts(ni1)
                                     ni2 = ni2 + 1
                                 End If
                             Next
 
                             Dim cmpStr As String
-                            afterquote = FALSE
+                            afterquote = False
                             cmpStr = ""
                             ' A token beginning with a quote opens a string. A lone quote closes
                             ' an open string. Tokens in between are left as typed.
                             For q1 = 0 To ni2 - 1
-                                If afterquote = True And hp4xcmdlst_each_line(q1) = """" Then
-                                    afterquote = FALSE
+                                If afterquote = True And lineTokens(q1) = """" Then
+                                    afterquote = False
                                 Else
-                                    If Mid(hp4xcmdlst_each_line(q1), 1, 1) = """" Then
-                                        afterquote = TRUE
+                                    If Mid(lineTokens(q1), 1, 1) = """" Then
+                                        afterquote = True
                                     End If
                                 End If
                                 For num As Integer = 0 To hp4xcmdlst.Length - 1
                                     If Not afterquote Then
-                                        hp4xcmdlst_each_line(q1) = hp4xcmdlst_each_line(q1).Replace(hp4xcmdlst(num), UCase(hp4xcmdlst(num)))
+                                        lineTokens(q1) = lineTokens(q1).Replace(hp4xcmdlst(num), UCase(hp4xcmdlst(num)))
                                     End If
                                 Next
 
                                 ' A token that also ends with a quote, such as "abc", closes the
                                 ' string it opened. Its own replacement was already skipped above.
-                                If Mid(hp4xcmdlst_each_line(q1), Len(hp4xcmdlst_each_line(q1)), 1) = """" Then
-                                    If hp4xcmdlst_each_line(q1) <> """" Then
-                                        afterquote = FALSE
+                                If Mid(lineTokens(q1), Len(lineTokens(q1)), 1) = """" Then
+                                    If lineTokens(q1) <> """" Then
+                                        afterquote = False
                                     End If
                                 End If
-                                cmpStr = cmpStr & hp4xcmdlst_each_line(q1)
+                                cmpStr = cmpStr & lineTokens(q1)
                                 If Not q1 = ni2 - 1 Then
                                     cmpStr = cmpStr & " "
                                 End If
@@ -445,9 +440,9 @@ checklines:
                     tboxx.Text = saveAll
                     changeTextAsciiSym()
                     tboxx.SelectionStart = ccndx
-                    vareditorinfo(si).updated = FALSE
+                    vareditorinfo(si).updated = False
                     vareditorinfo(si).filePath = filen
-                    vareditorinfo(si).fromCalc = FALSE
+                    vareditorinfo(si).fromCalc = False
                     dradetix2frm.tabVarEditor.TabPages(si).ImageIndex = 0
                     dradetix2frm.tabVarEditor.TabPages(si).ToolTipText = filen
                     sploc = filen.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
@@ -461,7 +456,7 @@ checklines:
                         ' edited.
                         For j = 1 To num_var_var
                             If UCase(vareditorinfo(si).filePath) = UCase(var_path_var(j) & IO.Path.DirectorySeparatorChar & var_name_var(j)) Then
-                                projectUpdated = TRUE
+                                projectUpdated = True
                                 var_edited_date_var(j) = Date.Now
                                 SaveProjectDisplayStatus()
                                 SetUpProjectViewNodes()
@@ -473,8 +468,8 @@ checklines:
                         If fname = "" Then
                             fname = "New"
                         End If
-                        gg = MessageBox.Show("Add file to project '" & fname & "'? ", "Save Variable", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                        If gg = Windows.Forms.DialogResult.Yes Then
+                        answer = MessageBox.Show("Add file to project '" & fname & "'? ", "Save Variable", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                        If answer = Windows.Forms.DialogResult.Yes Then
                             tmpfn = vareditorinfo(si).filePath
                             ' "C:\p\X": LastIndexOf=4, jj=6, so filen="X" and
                             ' pathn=Mid(1,4)="C:\p", with no trailing backslash.
@@ -503,7 +498,7 @@ checklines:
 		' Callers read the disposed flag instead of a return value. False leaves the tab and its
 		' entry in place.
 		If vareditorinfo(ii).keepOpenUntilClosedByCloseVar Then
-			vareditorinfo(ii).disposed = FALSE
+			vareditorinfo(ii).disposed = False
 			Exit Sub
 		End If
 		If Not vareditorinfo(ii).isGrob Then
@@ -515,10 +510,10 @@ checklines:
 					If msg = "" Then
 						msg = "Variable"
 					End If
-					dgr = MessageBox.Show(msg & " has been edited." & Chr(13) & Chr(10) & "OK to close variable?", "Close Var", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+					dgr = MessageBox.Show(msg & " has been edited." & vbCrLf & "OK to close variable?", "Close Var", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 				End If
 				If dgr = System.Windows.Forms.DialogResult.No Then
-					vareditorinfo(ii).disposed = FALSE
+					vareditorinfo(ii).disposed = False
 					Exit Sub
 				End If
 			End If
@@ -547,16 +542,16 @@ checklines:
                 dradetix2frm.tabVarEditor.TabPages(si).Dispose()
 			End If
 		End If
-		vareditorinfo(ii).disposed = TRUE
+		vareditorinfo(ii).disposed = True
 	End Sub
-	Public Sub Close_Var(ByVal sflag As Boolean, ByVal indx As Integer)
+	Public Sub Close_Var(ByVal useIndex As Boolean, ByVal indx As Integer)
 		Dim ii, si As Integer
 
 		' Closing the selected tab clears keepOpenUntilClosedByCloseVar, so a user close always
 		' proceeds. Closing by index honours the flag.
-		If Not sflag Then
+		If Not useIndex Then
 			si = dradetix2frm.tabVarEditor.SelectedIndex
-            If si <> - 1 Then vareditorinfo(si).keepOpenUntilClosedByCloseVar = FALSE
+            If si <> - 1 Then vareditorinfo(si).keepOpenUntilClosedByCloseVar = False
         Else
 			si = indx
 		End If
@@ -572,7 +567,7 @@ checklines:
                 gvarEditorPage = gvarEditorPage - 1
                 gFindSi = -1
                 gLastChangedEditorSi = -1
-                gFindNew = TRUE
+                gFindNew = True
                 ' With no tabs left this becomes ReDim (-1), leaving an empty array rather than
                 ' Nothing.
                 ReDim Preserve vareditorinfo(gvarEditorPage - 1)

@@ -15,9 +15,9 @@ Partial Module modMain
     ' view type variables
     '*********************************************************
     ' SELECT DOWNLOAD PROJECT VIEW
-    ' THIS IS INITIALLY SET TO FALSE 
+    ' THIS IS INITIALLY SET TO False 
     ' WHEN THE APPLICATION STARTS UP.
-    ' THIS VARIABLE IS SET TO TRUE 
+    ' THIS VARIABLE IS SET TO True 
     ' IF THE USER CLICKS OPEN ON A 
     ' PROJECT.  WHEN THE USER OPENS A
     ' PROJECT, THE VIEW MODE WILL BE 

@@ -163,10 +163,10 @@ Partial Module modMain
     Public gFindFirstIndx As Integer = -1
     Public gLastChangedEditorSi As Integer = -1
     Public selectDownloadProjectViewForOpenedProject As Boolean = True
-    Public viewMode As Integer = 1
+    Public viewMode As Integer = PROJECT_VIEW
     Public dropDataSource As Integer = 0
     Public openCalVar As Boolean = False    'false=dialogview 'true=popped window mode
-    Public toolMode As Integer = 1
+    Public toolMode As Integer = VIEW_VAR_EDITOR
     Public sharedVersion As Boolean = True
     Public wwwSite As String = "www.calceditor.example"
     Public numTimesUsed As Integer = 0
@@ -262,14 +262,12 @@ Partial Module modMain
         Dim contextMenuListViewDRADETIX2 As ContextMenu = New ContextMenu
         Dim menuItem1ForContextMenuListViewDRADETIX2 As MenuItem = New MenuItem
         Dim menuItem2ForContextMenuListViewDRADETIX2 As MenuItem = New MenuItem
-        Dim cm As ContextMenu
 
         dradetix2frm.listViewDRADETIX2.ContextMenu = contextMenuListViewDRADETIX2
-        cm = dradetix2frm.listViewDRADETIX2.ContextMenu
         ' The order of these Add calls fixes MenuItems(0) and MenuItems(1), which the Popup
         ' handler addresses by index.
-        cm.MenuItems.Add(menuItem1ForContextMenuListViewDRADETIX2)
-        cm.MenuItems.Add(menuItem2ForContextMenuListViewDRADETIX2)
+        contextMenuListViewDRADETIX2.MenuItems.Add(menuItem1ForContextMenuListViewDRADETIX2)
+        contextMenuListViewDRADETIX2.MenuItems.Add(menuItem2ForContextMenuListViewDRADETIX2)
 
         AddHandler menuItem1ForContextMenuListViewDRADETIX2.Click, AddressOf listViewDRADETIX2menuItem1_click
         AddHandler menuItem2ForContextMenuListViewDRADETIX2.Click, AddressOf listViewDRADETIX2menuItem2_click
@@ -315,7 +313,6 @@ Partial Module modMain
         Dim lItem As ListViewItem
         Dim item As ListView.SelectedListViewItemCollection
         Dim varName As String
-        Dim i As Object
 
         Select Case viewMode
             Case DOWNLOAD_PROJECT_VIEW
