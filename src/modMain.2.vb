@@ -450,8 +450,8 @@ Partial Module modMain
         If (Not rtb.TextLength = vareditorinfo(selected_tpi).charCnt) Or sender Is rtb Then
             vareditorinfo(selected_tpi).updated = True
             gLastChangedEditorSi = selected_tpi
-            ' Tabs opened from the calculator get image 4 and switch to the from-calculator view; other tabs get
-            ' image 1.
+            ' Tabs opened from the calculator get image 4 and switch to the from-calculator view;
+            ' other tabs get image 1.
             If Not vareditorinfo(selected_tpi).fromCalc Then
                 dradetix2frm.tabVarEditor.TabPages(selected_tpi).ImageIndex = 1 'red dot
             Else

@@ -358,8 +358,7 @@ Public Function CheckIfGrob(ByVal FileName As Object) As Boolean
         ' File number 1 is shared with Save_GrobData. Finally closes it on every path.
         FileOpen(1, FileName, OpenMode.Input)
         Do While Not EOF(1)
-            Dim temp As String = LineInput(1)
-            buf += temp
+            buf += LineInput(1)
         Loop
     Catch
         MsgBox("Error opening User-RPL variable!", MsgBoxStyle.Exclamation, "Open Variable")
@@ -400,7 +399,7 @@ Public Sub SaveGrob()
         answer = MessageBox.Show("No region selected!" & vbCrLf & "Save as 131X80 GROB?", "Save GROB", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
 
         If answer = System.Windows.Forms.DialogResult.No Then Exit Sub
-        pickx0 = 1 : picky0 = 1 : pickx1 = 131 : picky1 = 80
+        pickx0 = 1 : picky0 = 1 : pickx1 = GRID_X_CELL : picky1 = GRID_Y_CELL
         addflag = True
     End If
 

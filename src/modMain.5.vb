@@ -7,12 +7,12 @@ Partial Module modMain
     ''' has an even digit count.
     ''' </summary>
     Public Function GetGrobStr(ByVal addColorInfoFlag As Boolean) As String
-        Dim bytesubtotal, bytetotal As Integer
-        Dim nibtotal As String
-        Dim byteval As Integer
-        Dim grobstr, newcolorstr, nibval As String
-        Dim mpxbmp, mpybmp, i, j, xbmp, ybmp, bytesinrow, k As Integer
-        Dim grobflag As Boolean
+        Dim bit, nibble As Integer
+        Dim hexDigit As String
+        Dim cellValue As Integer
+        Dim grobstr, newcolorstr As String
+        Dim digitsPerRow, i, j, xbmp, ybmp, bytesinrow, k As Integer
+        Dim hasColor As Boolean
 
         ' The corners are inclusive, so a pick from x 3 to 12 gives a width of 10.
         xbmp = pickx1 - pickx0 + 1
@@ -22,51 +22,51 @@ Partial Module modMain
         ' row; the last 6 of those 16 bits are padding.
         bytesinrow = xbmp \ 8
         If xbmp - bytesinrow * 8 > 0 Then bytesinrow += 1
-        mpxbmp = 2 * bytesinrow
+        digitsPerRow = 2 * bytesinrow
 
         For j = picky0 To picky1
             'for each row
             k = pickx0
-            For i = 1 To mpxbmp
+            For i = 1 To digitsPerRow
                 'for each char in row
-                bytetotal = 0
+                nibble = 0
                 'for each bit in a char
-                For bytesubtotal = 0 To 3
+                For bit = 0 To 3
                     ' Padding bits past the right edge are always written as 0.
                     If k > pickx1 Then
-                        byteval = 0
+                        cellValue = 0
                     Else
-                        byteval = grob_cells(k, j)
+                        cellValue = grob_cells(k, j)
                     End If
                     k += 1
-                    If byteval <> 0 Then bytetotal += CType(2 ^ bytesubtotal, Integer)
+                    If cellValue <> 0 Then nibble += CType(2 ^ bit, Integer)
                 Next
-                If bytetotal < 10 Then
-                    nibtotal = CStr(bytetotal)
+                If nibble < 10 Then
+                    hexDigit = CStr(nibble)
                 Else
-                    Select Case bytetotal - 10
+                    Select Case nibble - 10
                         Case 0
-                            nibtotal = "A"
+                            hexDigit = "A"
 
                         Case 1
-                            nibtotal = "B"
+                            hexDigit = "B"
 
                         Case 2
-                            nibtotal = "C"
+                            hexDigit = "C"
 
                         Case 3
-                            nibtotal = "D"
+                            hexDigit = "D"
 
                         Case 4
-                            nibtotal = "E"
+                            hexDigit = "E"
 
                         ' The sum of four bits can be at most 15, so Case Else is reached only for
                         ' 15.
                         Case Else
-                            nibtotal = "F"
+                            hexDigit = "F"
                     End Select
                 End If
-                grobstr += nibtotal
+                grobstr += hexDigit
             Next
 
         Next
@@ -75,7 +75,7 @@ Partial Module modMain
             ' Colour data is appended only when isLiteEdition returns False.
             If Not isLiteEdition(True, "Lite Edition will insert GROB code, but not its color information.") Then
                 newcolorstr = ""
-                grobflag = False
+                hasColor = False
                 newcolorstr += vbCrLf & "@ZGROBCOLORS "
                 ' Colours are listed column by column (x outer, y inner). The colour reader in
                 ' Display_Grob_From_Str depends on this same order.
@@ -83,19 +83,18 @@ Partial Module modMain
                     For j = picky0 To picky1
                         ' Alpha is ignored here. The colour block is added only if at least one
                         ' pixel in the rectangle has a non-zero RGB value.
-                        If grob_colors(i, j).R <> 0 Or grob_colors(i, j).G <> 0 Or grob_colors(i, j).B <> 0 Then grobflag = True
+                        If grob_colors(i, j).R <> 0 Or grob_colors(i, j).G <> 0 Or grob_colors(i, j).B <> 0 Then hasColor = True
                         newcolorstr += grob_colors(i, j).ToArgb.ToString() & " "
                     Next
                 Next
-                If grobflag = True Then grobstr += newcolorstr + vbCrLf
+                If hasColor = True Then grobstr += newcolorstr + vbCrLf
             End If
         End If
         Return grobstr
     End Function
 
     Public Sub OpenGrob()
-        Dim vflag As Object
-        Dim btnstyle As Object
+        Dim grobFileName As Object
 
         ' Any failing statement below is skipped without notice.
         On Error Resume Next
@@ -105,8 +104,8 @@ Partial Module modMain
         dradetix2frm.OpenFileDialogHP4XVar.ShowDialog()
 
         If dradetix2frm.OpenFileDialogHP4XVar.FileName <> "" Then
-            vflag = dradetix2frm.OpenFileDialogHP4XVar.FileName
-            If CheckIfGrob(vflag) = False Then
+            grobFileName = dradetix2frm.OpenFileDialogHP4XVar.FileName
+            If CheckIfGrob(grobFileName) = False Then
                 MsgBox("Invalid GROB file", MsgBoxStyle.Exclamation, "Open GROB")
                 Exit Sub
             End If
@@ -115,46 +114,42 @@ Partial Module modMain
                 If MessageBox.Show("GROB Space has been edited." + vbCrLf + "OK to load GROB file?", "Load GROB", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then Exit Sub
             End If
             If mpx = 0 Then
-                ' 49 is OKCancel (1) plus Exclamation (48), so Cancel stops the load.
-                btnstyle = 49
-                If MsgBox("Will load at (0,0)", btnstyle, "No load point selected!") = MsgBoxResult.Cancel Then Exit Sub
+                If MsgBox("Will load at (0,0)", MsgBoxStyle.OKCancel Or MsgBoxStyle.Exclamation, "No load point selected!") = MsgBoxResult.Cancel Then Exit Sub
             End If
-            Read_GrobData(vflag, False)
+            Read_GrobData(grobFileName, False)
             grob_dirty = 0
         End If
 
     End Sub
 
-    Public Sub Display_Grob_Var(ByVal FileName As Object, ByVal vFlag As Object, ByVal ci As Object, ByVal cflag As Object)
+    Public Sub Display_Grob_Var(ByVal FileName As Object, ByVal doubleSize As Object, ByVal controlIndex As Object, ByVal useColorFile As Object)
 
-        ' With vFlag set, the preview is double size: each of the 131x80 cells becomes a 2x2
+        ' With doubleSize set, the preview is double size: each of the 131x80 cells becomes a 2x2
         ' block.
-        Dim GrobBitmap As New Bitmap(CType(IIf(vFlag = True, 262, 131), Integer), CType(IIf(vFlag = True, 160, 80), Integer))
+        Dim GrobBitmap As New Bitmap(CType(IIf(doubleSize = True, 262, 131), Integer), CType(IIf(doubleSize = True, 160, 80), Integer))
         Dim xcnt, ycnt, i, k, tabnum As Integer
-        Dim elt As PictureBox
-        Dim eltstatic As Label
-        Dim tempcolor As Color
-        Dim R, G, B As Byte
+        Dim previewBox As PictureBox
+        Dim captionLabel As Label
 
         tabnum = dradetix2frm.tabVarEditor.SelectedIndex
         If tabnum <> -1 Then
-            ' This relies on control order in the tab: the picture box sits at index ci and its
-            ' caption label at ci+1.
-            elt = dradetix2frm.tabVarEditor.TabPages(tabnum).Controls.Item(ci)
-            eltstatic = dradetix2frm.tabVarEditor.TabPages(tabnum).Controls.Item(ci + 1)
+            ' This relies on control order in the tab: the picture box sits at index controlIndex
+            ' and its caption label at controlIndex+1.
+            previewBox = dradetix2frm.tabVarEditor.TabPages(tabnum).Controls.Item(controlIndex)
+            captionLabel = dradetix2frm.tabVarEditor.TabPages(tabnum).Controls.Item(controlIndex + 1)
 
-            If vFlag = True Then
+            If doubleSize = True Then
                 ' Clears the preview grid so a smaller GROB does not show pixels left over from
                 ' the previous one.
-                For ycnt = 1 To 80
-                    For xcnt = 1 To 131
+                For ycnt = 1 To GRID_Y_CELL
+                    For xcnt = 1 To GRID_X_CELL
                         egrob_cells(xcnt, ycnt) = 0
                     Next
                 Next
                 Read_GrobData(FileName, True)
             End If
             Dim xm, ym As Integer
-            If cflag = True Then
+            If useColorFile = True Then
                 Try
                     ' The .pxc file holds a width, a height, then width*height ARGB integers with
                     ' x as the outer loop. On any read error the preview falls back to black,
@@ -166,27 +161,26 @@ Partial Module modMain
                         For k = 1 To ym
                             Dim colorARGB As Integer
                             Input(1, colorARGB)
-                            tempcolor = Color.FromArgb(colorARGB)
-                            egrob_colors(i, k) = tempcolor
+                            egrob_colors(i, k) = Color.FromArgb(colorARGB)
                         Next
                     Next
                 Catch ex As Exception
-                    cflag = False
+                    useColorFile = False
                 Finally
                     FileClose(1)
                 End Try
             End If
-            For ycnt = 1 To 80
-                For xcnt = 1 To 131
+            For ycnt = 1 To GRID_Y_CELL
+                For xcnt = 1 To GRID_X_CELL
                     If egrob_cells(xcnt, ycnt) <> 0 Then
-                        If vFlag = False Then
-                            If cflag = True Then
+                        If doubleSize = False Then
+                            If useColorFile = True Then
                                 GrobBitmap.SetPixel(xcnt - 1, ycnt - 1, egrob_colors(xcnt, ycnt))
                             Else
                                 GrobBitmap.SetPixel(xcnt - 1, ycnt - 1, Color.Black)
                             End If
                         Else
-                            If cflag = True Then
+                            If useColorFile = True Then
                                 GrobBitmap.SetPixel((xcnt - 1) * 2, (ycnt - 1) * 2, egrob_colors(xcnt, ycnt))
                                 GrobBitmap.SetPixel((xcnt - 1) * 2 + 1, (ycnt - 1) * 2, egrob_colors(xcnt, ycnt))
                                 GrobBitmap.SetPixel((xcnt - 1) * 2, (ycnt - 1) * 2 + 1, egrob_colors(xcnt, ycnt))
@@ -200,7 +194,7 @@ Partial Module modMain
                         End If
 
                     Else
-                        If vFlag = False Then
+                        If doubleSize = False Then
                             GrobBitmap.SetPixel(xcnt - 1, ycnt - 1, Color.White)
                         Else
                             GrobBitmap.SetPixel((xcnt - 1) * 2, (ycnt - 1) * 2, Color.White)
@@ -212,22 +206,21 @@ Partial Module modMain
 
                 Next
             Next
-            elt.Image = GrobBitmap
+            previewBox.Image = GrobBitmap
             ' Str puts a leading space before non-negative numbers, so the caption reads " 8 x 16
             ' GROB".
-            eltstatic.Text = Str(egrobwid) + " x" + Str(egrobhgt) + " GROB"
+            captionLabel.Text = Str(egrobwid) + " x" + Str(egrobhgt) + " GROB"
         End If
     End Sub
 
     Public Sub Read_GrobData(ByVal FileName As Object, ByVal eflag As Object)
-        Dim hpline, char0 As String
+        Dim hpline As String
         Try
             ' Lines are joined without breaks, so hex data split over several lines becomes one
             ' unbroken run of digits.
             FileOpen(1, FileName, OpenMode.Input)
             Do While Not EOF(1)
-                char0 = LineInput(1)
-                hpline += char0
+                hpline += LineInput(1)
             Loop
         Catch
             MsgBox("Error opening User-RPL variable!", MsgBoxStyle.Exclamation, "Open GROB Variable")
@@ -239,11 +232,9 @@ Partial Module modMain
 
     Public Sub Display_Grob_From_Str(ByVal hpline As String, ByVal eflag As Boolean, ByVal fname As String)
 
-        Dim xst, yst, i, j, charpos, startpos, xbmp, ybmp, bytesinrow, mpxbmp, k, xcur As Integer
+        Dim xst, yst, i, j, charpos, startpos, xbmp, ybmp, bytesinrow, digitsPerRow, k, xcur As Integer
         Dim char1 As String
-        Dim nibval As Integer
-        Dim nextcolor As Color
-        Dim intcolor, chk, grobflag, xminp, yminp As Integer
+        Dim nibble, lastRow As Integer
         Dim colorinfodefined As Boolean
 
         ' Drops everything before "GROB". IndexOf is 0-based and Mid is 1-based, hence the +1.
@@ -270,7 +261,7 @@ Partial Module modMain
             End If
             bytesinrow = xbmp \ 8
             If xbmp - bytesinrow * 8 > 0 Then bytesinrow += 1
-            mpxbmp = 2 * bytesinrow
+            digitsPerRow = 2 * bytesinrow
             ' Edit previews load at (1,1) into the egrob arrays. Otherwise the GROB goes to the
             ' chosen load point, or to (1,1) when mpx is 0.
             If eflag = True Then
@@ -280,41 +271,41 @@ Partial Module modMain
                 If mpx = 0 Then
                     xst = 1
                 Else
-                    xst = CType(mpx, Integer)
+                    xst = mpx
                 End If
                 If mpx = 0 Then
                     yst = 1
                 Else
-                    yst = CType(mpy, Integer)
+                    yst = mpy
                 End If
             End If
-            ' xminp holds the last row to fill. Rows past 80 are clipped.
-            If yst + ybmp - 1 > 80 Then
-                xminp = 80
+            ' Rows past the grid are clipped.
+            If yst + ybmp - 1 > GRID_Y_CELL Then
+                lastRow = GRID_Y_CELL
             Else
-                xminp = yst + ybmp - 1
+                lastRow = yst + ybmp - 1
             End If
-            For j = yst To xminp
+            For j = yst To lastRow
                 'for each row
                 xcur = xst
-                For i = 1 To mpxbmp
+                For i = 1 To digitsPerRow
                     'for each character
                     char1 = Mid(hpline, charpos, 1)
-                    intcolor = Asc(char1)
+                    nibble = Asc(char1)
                     charpos += 1
-                    If xcur <= 131 Then
+                    If xcur <= GRID_X_CELL Then
                         ' Only "0" to "9" and uppercase "A" to "F" decode to 0 to 15. "A" is 65,
                         ' and 65-55 gives 10.
-                        If intcolor < 65 Then
-                            intcolor -= 48
+                        If nibble < 65 Then
+                            nibble -= 48
                         Else
-                            intcolor -= 55
+                            nibble -= 55
                         End If
                         For k = 0 To 3
                             'for each bit
                             If xcur - xst + 1 <= xbmp Then
-                                If intcolor And CInt((2 ^ k)) Then
-                                    If xcur <= 131 Then
+                                If nibble And CInt((2 ^ k)) Then
+                                    If xcur <= GRID_X_CELL Then
                                         If eflag = False Then
                                             grob_cells(xcur, j) = On_or_off(1, xcur, j)
                                         Else
@@ -322,7 +313,7 @@ Partial Module modMain
                                         End If
                                     End If
                                 Else
-                                    If xcur <= 131 Then
+                                    If xcur <= GRID_X_CELL Then
                                         If eflag = False Then
                                             grob_cells(xcur, j) = On_or_off(0, xcur, j)
                                         Else
@@ -344,8 +335,8 @@ Partial Module modMain
                 dys = yst
                 dwid = xbmp
                 dhgt = ybmp
-                If xst + xbmp - 1 > 131 Then dwid = 131 - xst + 1
-                If yst + ybmp - 1 > 80 Then dhgt = 80 - yst + 1
+                If xst + xbmp - 1 > GRID_X_CELL Then dwid = GRID_X_CELL - xst + 1
+                If yst + ybmp - 1 > GRID_Y_CELL Then dhgt = GRID_Y_CELL - yst + 1
                 ' With no file name, colours come from an inline "@ZGROBCOLORS" block. Otherwise
                 ' they come from fname plus ".pxc".
                 If fname = "" Then
@@ -374,10 +365,7 @@ Partial Module modMain
                                             index += 1
                                         End If
                                     End While
-                                    chk = CInt(colorinfo(index))
-
-                                    nextcolor = Color.FromArgb(chk)
-                                    grob_colors(xst, yst) = nextcolor
+                                    grob_colors(xst, yst) = Color.FromArgb(CInt(colorinfo(index)))
                                     ccount += 1
                                     If ccount = xbmp * ybmp Then
                                         Exit For
@@ -403,8 +391,7 @@ Partial Module modMain
                             For j = dys To dys + yb - 1
                                 Dim colorARGB As Integer
                                 Input(1, colorARGB)
-                                nextcolor = Color.FromArgb(colorARGB)
-                                grob_colors(i, j) = nextcolor
+                                grob_colors(i, j) = Color.FromArgb(colorARGB)
                             Next
                         Next
                         colorinfodefined = True
@@ -434,26 +421,24 @@ Partial Module modMain
 #End Region
 
     Public Sub InsertFile()
-        Dim timechars As Integer
-        Dim hpline, fullhpcom, charadd As String
+        Dim tabIndex As Integer
+        Dim insertPath, fileText As String
 
-        ' timechars holds the selected tab index and is -1 when no tab is open.
-        timechars = dradetix2frm.tabVarEditor.SelectedIndex
-        If timechars <> -1 Then
-            If vareditorinfo(timechars).isGrob = False Then
+        tabIndex = dradetix2frm.tabVarEditor.SelectedIndex
+        If tabIndex <> -1 Then
+            If vareditorinfo(tabIndex).isGrob = False Then
                 ' This assumes control 0 of a text tab is its RichTextBox.
-                Dim filemod As RichTextBox = dradetix2frm.tabVarEditor.TabPages(timechars).Controls.Item(0)
+                Dim editor As RichTextBox = dradetix2frm.tabVarEditor.TabPages(tabIndex).Controls.Item(0)
                 dradetix2frm.OpenFileDialogHP4XVar.FileName = ""
                 dradetix2frm.OpenFileDialogHP4XVar.Filter = "User-RPL Variables (*)|*"
                 dradetix2frm.OpenFileDialogHP4XVar.Title = "Open User-RPL Variable"
                 dradetix2frm.OpenFileDialogHP4XVar.ShowDialog()
                 If dradetix2frm.OpenFileDialogHP4XVar.FileName <> "" Then
-                    hpline = dradetix2frm.OpenFileDialogHP4XVar.FileName
+                    insertPath = dradetix2frm.OpenFileDialogHP4XVar.FileName
                     Try
-                        FileOpen(1, hpline, OpenMode.Input)
+                        FileOpen(1, insertPath, OpenMode.Input)
                         Do While Not EOF(1)
-                            charadd = LineInput(1) + vbCrLf
-                            fullhpcom += charadd
+                            fileText += LineInput(1) + vbCrLf
                         Loop
                     Catch
                         MsgBox("Error opening User-RPL variable!", MsgBoxStyle.Exclamation, "Insert Variable")
@@ -463,10 +448,10 @@ Partial Module modMain
                     ' Skips the first 20 characters of a "%%HP: T(" header. The length Len-20
                     ' works only because SHAREDWARE_VERSION_NOTICE_TIME is 20; changing that
                     ' constant would cut off the end of the inserted text.
-                    If Mid(fullhpcom, 1, 8) = "%%HP: T(" Then fullhpcom = Mid(fullhpcom, 21, Len(fullhpcom) - SHAREDWARE_VERSION_NOTICE_TIME)
+                    If Mid(fileText, 1, 8) = "%%HP: T(" Then fileText = Mid(fileText, 21, Len(fileText) - SHAREDWARE_VERSION_NOTICE_TIME)
                     ' Replaces the current selection, or inserts at the caret when nothing is
                     ' selected.
-                    filemod.SelectedText = fullhpcom
+                    editor.SelectedText = fileText
                 End If
             End If
         End If
@@ -476,16 +461,16 @@ Partial Module modMain
 #Region "HP4X Variable Editor Action Insert Code"
     Public Sub insertLabelsOff()
 
-        Dim timechars As Integer
-        Dim hpprecode As String
-        timechars = dradetix2frm.tabVarEditor.SelectedIndex
-        hpprecode = ""
-        If timechars <> -1 Then
-            If vareditorinfo(timechars).isGrob = False Then
-                Dim filemod As RichTextBox = dradetix2frm.tabVarEditor.TabPages(timechars).Controls.Item(0)
+        Dim tabIndex As Integer
+        Dim markerText As String
+        tabIndex = dradetix2frm.tabVarEditor.SelectedIndex
+        markerText = ""
+        If tabIndex <> -1 Then
+            If vareditorinfo(tabIndex).isGrob = False Then
+                Dim editor As RichTextBox = dradetix2frm.tabVarEditor.TabPages(tabIndex).Controls.Item(0)
                 ' The marker is placed on its own line, with line breaks before and after it.
-                hpprecode += vbCrLf & "@ZKEYLABELSOFF "
-                filemod.SelectedText = hpprecode + vbCrLf
+                markerText += vbCrLf & "@ZKEYLABELSOFF "
+                editor.SelectedText = markerText + vbCrLf
             End If
         End If
     End Sub

@@ -5,11 +5,10 @@ Imports Microsoft.Win32
 Partial Module modMain
 	
     Sub labelsCodeToTool()
-        Dim i, line, j As Integer
-        Dim result As Object
-        Dim ss, line1() As String
+        Dim i, labelCount, j As Integer
+        Dim ss, tokens() As String
         Dim tabIndex As Integer
-        Dim h2packedstr As String
+        Dim labelText As String
         Dim done As Boolean
         Dim text As System.Windows.Forms.RichTextBox
         Dim cIdx As Integer
@@ -27,58 +26,58 @@ Partial Module modMain
                             ' Token layout, as written by insertLabels: 0 directive, 1 total token
                             ' count, 2 random number, 3 back colour, 4 fore colour, 5 label count,
                             ' then index/label pairs from 6. Tokens 1 and 2 are skipped here.
-                            line1 = ss.Split(New Char() {" ", ControlChars.Cr, ControlChars.Lf})
-                            cIdx = CType(line1(3), Integer)
+                            tokens = ss.Split(New Char() {" ", ControlChars.Cr, ControlChars.Lf})
+                            cIdx = CType(tokens(3), Integer)
                             ' Colours are stored as signed ARGB integers, so FromArgb restores the
                             ' alpha as well as the RGB value.
                             labelBackColor = Color.FromArgb(cIdx)
-                            cIdx = CType(line1(4), Integer)
+                            cIdx = CType(tokens(4), Integer)
                             labelForeColor = Color.FromArgb(cIdx)
-                            line = CType(line1(5), Integer)
+                            labelCount = CType(tokens(5), Integer)
                             j = 6
                             For i = 0 To 49
                                 ' Labels are cleared before parsing, so only slots named in the
                                 ' code end up filled.
                                 keyLabels(i) = ""
                             Next
-                            For i = 1 To line
-                                cIdx = CType(line1(j), Integer)
+                            For i = 1 To labelCount
+                                cIdx = CType(tokens(j), Integer)
                                 j = j + 1
                                 ' A label without spaces is a single token with quotes at both
                                 ' ends. Anything else is rebuilt from several tokens below.
-                                If (VB.Mid(line1(j), 1, 1) = """") And (VB.Mid(line1(j), line1(j).Length, 1) = """") Then
-                                    keyLabels(cIdx) = VB.Mid(line1(j), 2, line1(j).Length - 2)
+                                If (VB.Mid(tokens(j), 1, 1) = """") And (VB.Mid(tokens(j), tokens(j).Length, 1) = """") Then
+                                    keyLabels(cIdx) = VB.Mid(tokens(j), 2, tokens(j).Length - 2)
                                     j = j + 1
                                 Else
                                     done = False
                                     ' Drops the opening quote and restores the space the split
                                     ' removed. For "AB CD", tokens "AB and CD" give AB CD.
-                                    h2packedstr = VB.Mid(line1(j), 2, line1(j).Length - 1) & " "
+                                    labelText = VB.Mid(tokens(j), 2, tokens(j).Length - 1) & " "
                                     While Not done
                                         j = j + 1
-                                        If VB.Mid(line1(j), line1(j).Length, 1) = """" Then
-                                            h2packedstr = h2packedstr & VB.Mid(line1(j), 1, line1(j).Length - 1)
+                                        If VB.Mid(tokens(j), tokens(j).Length, 1) = """" Then
+                                            labelText = labelText & VB.Mid(tokens(j), 1, tokens(j).Length - 1)
                                             j = j + 1
-                                            keyLabels(cIdx) = h2packedstr
+                                            keyLabels(cIdx) = labelText
                                             done = True
                                         Else
-                                            h2packedstr = h2packedstr & line1(j) & " "
+                                            labelText = labelText & tokens(j) & " "
                                         End If
                                     End While
                                 End If
                             Next
                         Catch
-                            result = MsgBox("Selected string is not valid UCalc key label code!", _
+                            MsgBox("Selected string is not valid UCalc key label code!", _
                                         MsgBoxStyle.Exclamation, _
                                         "Edit Key Labels")
                         End Try
                     Else
-                        result = MsgBox("Selected string is not UCalc key labels code!", _
+                        MsgBox("Selected string is not UCalc key labels code!", _
                                 MsgBoxStyle.Exclamation, _
                                 "Edit Key Labels")
                     End If
                 Else
-                    result = MsgBox("No UCalc key labels code selected", MsgBoxStyle.Exclamation, _
+                    MsgBox("No UCalc key labels code selected", MsgBoxStyle.Exclamation, _
                                 "Edit Key Labels")
                 End If
             End If
@@ -89,16 +88,16 @@ Partial Module modMain
     End Sub
 
     Sub insertLabels()
-        Dim i, tabIdx, cIdx As Integer
-        Dim ss, tempstr As String
+        Dim i, tabIdx, randomTag As Integer
+        Dim ss, labelPairs As String
         Dim text As System.Windows.Forms.RichTextBox
         Dim labelDefined As Boolean
         Dim labelCount As Integer
-        Dim line1() As String
+        Dim tokens() As String
 
         tabIdx = dradetix2frm.tabVarEditor.SelectedIndex
         ss = ""
-        tempstr = ""
+        labelPairs = ""
         labelDefined = False
         labelCount = 0
         If tabIdx = -1 Then
@@ -120,27 +119,27 @@ Partial Module modMain
         End If
         For i = 0 To 49
             If keyLabels(i) <> "" Then
-                tempstr = tempstr & i.ToString & " "
-                tempstr = tempstr & """" & keyLabels(i) & """ "
+                labelPairs = labelPairs & i.ToString & " "
+                labelPairs = labelPairs & """" & keyLabels(i) & """ "
             End If
         Next
-        ' tempstr ends in a space, so the split yields one trailing empty token. Length - 1 counts
+        ' labelPairs ends in a space, so the split yields one trailing empty token. Length - 1 counts
         ' the real tokens, including each word of a multi-word label.
-        line1 = tempstr.Split(New Char() {" ", ControlChars.Cr, ControlChars.Lf})
+        tokens = labelPairs.Split(New Char() {" ", ControlChars.Cr, ControlChars.Lf})
         
         ss = ss & ControlChars.CrLf & "@ZKEYLABELS "
         ' Adds 6 for the directive and the five numbers, giving the directive's total token count.
         ' Label 3 "AB" alone gives 2 + 6 = 8.
-        ss = ss & (line1.Length - 1 + 6).ToString & " "
+        ss = ss & (tokens.Length - 1 + 6).ToString & " "
         Randomize()
         ' Rnd is in [0, 1), so this gives 0 to 10000000 after rounding. The parser reads this
         ' token but ignores it.
-        cIdx = CType(Rnd() * 10000000, Int32)
-        ss = ss & cIdx.ToString() & " "
+        randomTag = CType(Rnd() * 10000000, Int32)
+        ss = ss & randomTag.ToString() & " "
         ss = ss & labelBackColor.ToArgb().ToString & " "
         ss = ss & labelForeColor.ToArgb().ToString & " "
         ss = ss & labelCount.ToString & " "
-        ss = ss & tempstr
+        ss = ss & labelPairs
         ' Replaces the current selection, or inserts at the caret, with line breaks on both sides.
         text.SelectedText = ss & ControlChars.CrLf
 
@@ -176,7 +175,6 @@ Partial Module modMain
     End Sub
     Sub InsertGrob()
         Dim tabIdx As Integer
-        Dim message, title, result As Object
         Dim text As System.Windows.Forms.RichTextBox
 
         tabIdx = dradetix2frm.tabVarEditor.SelectedIndex
@@ -189,9 +187,7 @@ Partial Module modMain
         text = dradetix2frm.tabVarEditor.TabPages.Item(tabIdx).Controls(0)
         ' A zero pickx0 is taken to mean that no region is selected.
         If pickx0 = 0 Then
-            message = "No region selected!"
-            title = "Insert GROB"
-            result = MsgBox(message, MsgBoxStyle.Exclamation, title)
+            MsgBox("No region selected!", MsgBoxStyle.Exclamation, "Insert GROB")
             Exit Sub
         End If
 
@@ -229,7 +225,7 @@ Partial Module modMain
         dradetix2frm.lblProjectName.Text = "New"
         dradetix2frm.lblPrjLastSent.Text = "Project Last Downloaded: "
         SetUpProjectViewNodes()
-        SetUpView(1)
+        SetUpView(PROJECT_VIEW)
     End Sub
     Function isLiteEdition(ByVal displayMessage As Boolean, ByVal msg As String) As Boolean
         Dim resp As DialogResult
@@ -311,7 +307,7 @@ Partial Module modMain
             ss = prj_last_sent_date.ToString
         End If
         dradetix2frm.lblPrjLastSent.Text = "Project Last Downloaded: " & ss
-        SetUpView(1)
+        SetUpView(PROJECT_VIEW)
         OpenAllProjectVariables()
         If Not oldProj Then
             AddToRecentProjectList(fprojName)
@@ -323,14 +319,14 @@ Partial Module modMain
         Dim ss As String
         Dim tempsubMenuItem As MenuItem
         Dim menuRecentProjects As MenuItem
-        Dim mnuItemId As Integer
+        Dim itemCount As Integer
 
         menuRecentProjects = dradetix2frm.menuItemRecentProjects
         ' The shared version keeps only the project just opened.
         If sharedVersion Then
             gNumRecentProjects = 0
             ReDim Preserve gRecentProjects(gNumRecentProjects)
-            GoTo sh1
+            GoTo AddProjectToTop
         End If
         If gNumRecentProjects <> 0 Then
             'check to see if project already existed
@@ -349,7 +345,7 @@ Partial Module modMain
                 End If
             Next
         End If
-sh1:
+AddProjectToTop:
         'add new project to the top of the list
         gNumRecentProjects = gNumRecentProjects + 1
         ReDim Preserve gRecentProjects(gNumRecentProjects)
@@ -361,10 +357,10 @@ sh1:
         End If
         gRecentProjects(1) = projName
 
-        mnuItemId = menuRecentProjects.MenuItems.Count
-        If mnuItemId <> 0 Then
+        itemCount = menuRecentProjects.MenuItems.Count
+        If itemCount <> 0 Then
             ' Each pass disposes item 0. Clear afterwards empties anything still left.
-            For j = 1 To mnuItemId
+            For j = 1 To itemCount
                 menuRecentProjects.MenuItems(0).Dispose()
             Next
         End If
@@ -422,7 +418,6 @@ sh1:
 
 
 Sub SetUpKeyLabelsDesigner()
-    Dim tempLabel As Label = dradetix2KeyLabelsDesignfrm.Label1
     dradetix2KeyLabelsDesignfrm.Label1.Text = "ABCDE"
     
 End Sub
@@ -430,7 +425,7 @@ End Sub
     Sub SetUpRecentProjectsPanelView()
         Dim indx, id As Integer
         Dim pic As PictureBox
-        Dim tab As Label
+        Dim nameLabel As Label
         Dim ss As String
         Dim top As Object = 8
         Dim picId As Object = 0
@@ -462,29 +457,29 @@ End Sub
                 picId = 0
             End If
             'add label
-            tab = New Label()
-            tab.Top = top
-            tab.Left = 55
-            tab.Width = 80
-            tab.Height = 15
-            tab.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-            tab.BackColor = Color.White
+            nameLabel = New Label()
+            nameLabel.Top = top
+            nameLabel.Left = 55
+            nameLabel.Width = 80
+            nameLabel.Height = 15
+            nameLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            nameLabel.BackColor = Color.White
             ' Shows the file name without folder or extension, derived the same way as
             ' projectName.
             ss = VB.Mid(gRecentProjects(indx), 1, Len(gRecentProjects(indx)) - 4)
             id = ss.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
             ss = VB.Mid(ss, id, Len(ss) - id + 1)
-            tab.TextAlign = ContentAlignment.MiddleLeft
-            tab.Text = ss
-            tab.Tag = gRecentProjects(indx)
+            nameLabel.TextAlign = ContentAlignment.MiddleLeft
+            nameLabel.Text = ss
+            nameLabel.Tag = gRecentProjects(indx)
             'Added a tooltip to each Label
-            dradetix2ToolTip.SetToolTip(tab, gRecentProjects(indx))
+            dradetix2ToolTip.SetToolTip(nameLabel, gRecentProjects(indx))
 
             top = top + SHAREDWARE_VERSION_NOTICE_TIME
             AddHandler pic.DoubleClick, AddressOf pictBoxrp_Double_Click
-            AddHandler tab.DoubleClick, AddressOf lblrp_Double_Click
+            AddHandler nameLabel.DoubleClick, AddressOf lblrp_Double_Click
             view.Controls.Add(pic)
-            view.Controls.Add(tab)
+            view.Controls.Add(nameLabel)
         Next
     End Sub
     Sub lblrp_Double_Click(ByVal sender As Object, ByVal e As System.EventArgs)

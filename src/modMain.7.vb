@@ -17,16 +17,16 @@ Partial Module modMain
         ' variable must be implemented in the opening
         ' procedure.
 
-        Dim runningCount As Integer
+        Dim nodeIndex As Integer
         Dim t As TreeNode
         Dim tView As TreeView
         Dim trNodes As TreeNodeCollection
 
-        ' grob_merge_mode is forced to 1 only while the project opens and is put back afterwards,
-        ' so the user's own setting survives.
+        ' grob_merge_mode is forced to MERGE_MODE_REPL only while the project opens and is put
+        ' back afterwards, so the user's own setting survives.
         Dim save_grob_merge_mode As Integer
         save_grob_merge_mode = grob_merge_mode
-        grob_merge_mode = 1
+        grob_merge_mode = MERGE_MODE_REPL
 
         tView = dradetix2frm.treeViewProject
         dradetix2frm.Cursor = Cursors.WaitCursor
@@ -40,10 +40,10 @@ Partial Module modMain
         If trNodes Is Nothing Then
         Else
             For Each t In trNodes
-                runningCount = t.Index
+                nodeIndex = t.Index
                 ' Tree nodes are 0-based but the variable arrays are filled from 1, so node index
                 ' n maps to array entry n + 1.
-                Call Open_Var(var_path_grob_support(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_grob_support(runningCount + 1))
+                Call Open_Var(var_path_grob_support(nodeIndex + 1) & IO.Path.DirectorySeparatorChar & var_name_grob_support(nodeIndex + 1))
 
             Next
         End If
@@ -52,8 +52,8 @@ Partial Module modMain
         If trNodes Is Nothing Then
         Else
             For Each t In trNodes
-                runningCount = t.Index
-                Call Open_Var(var_path_grob(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_grob(runningCount + 1))
+                nodeIndex = t.Index
+                Call Open_Var(var_path_grob(nodeIndex + 1) & IO.Path.DirectorySeparatorChar & var_name_grob(nodeIndex + 1))
             Next
         End If
 
@@ -61,8 +61,8 @@ Partial Module modMain
         If trNodes Is Nothing Then
         Else
             For Each t In trNodes
-                runningCount = t.Index
-                Call Open_Var(var_path_var(runningCount + 1) & IO.Path.DirectorySeparatorChar & var_name_var(runningCount + 1))
+                nodeIndex = t.Index
+                Call Open_Var(var_path_var(nodeIndex + 1) & IO.Path.DirectorySeparatorChar & var_name_var(nodeIndex + 1))
             Next
         End If
 
@@ -328,9 +328,8 @@ Partial Module modMain
                 If saveAsFlag Then AddToRecentProjectList(projectPath)
             End If
         Else
-            Dim rslt
             ' When nothing has changed, no file is written and the function returns False.
-            rslt = MessageBox.Show("Current project not updated!", "Save Project", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            MessageBox.Show("Current project not updated!", "Save Project", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         End If
     End Function
 
@@ -340,18 +339,18 @@ Partial Module modMain
 
         Dim i
         Dim projlastsentdate As Date
-        Dim uedtg_file_num As Integer
+        Dim grobDesignFileNum As Integer
         Dim numvarvar As Integer
         Dim varnamevar() As String
         Dim vareditedvar() As System.DateTime
         Dim varpathvar() As String
         Dim numvargrob As Integer
         Dim varnamegrob() As String
-        Dim varediteddrob() As System.DateTime
+        Dim vareditedgrob() As System.DateTime
         Dim varpathgrob() As String
         Dim numvargrobsupport As Integer
         Dim varnamegrobsupport() As String
-        Dim varediteddrobsupport() As System.DateTime
+        Dim vareditedgrobsupport() As System.DateTime
         Dim varpathgrobsupport() As String
 
         ' Each array starts with one element, so an empty group still has a valid array to refer
@@ -360,10 +359,10 @@ Partial Module modMain
         ReDim vareditedvar(0 To 0)
         ReDim varpathvar(0 To 0)
         ReDim varnamegrob(0 To 0)
-        ReDim varediteddrob(0 To 0)
+        ReDim vareditedgrob(0 To 0)
         ReDim varpathgrob(0 To 0)
         ReDim varnamegrobsupport(0 To 0)
-        ReDim varediteddrobsupport(0 To 0)
+        ReDim vareditedgrobsupport(0 To 0)
         ReDim varpathgrobsupport(0 To 0)
 
         Try
@@ -373,7 +372,7 @@ Partial Module modMain
             ' already be open elsewhere.
             FileOpen(1, fprojName, OpenMode.Input)
             Input(1, projlastsentdate)
-            Input(1, uedtg_file_num)
+            Input(1, grobDesignFileNum)
             Input(1, numvarvar)
 
             If numvarvar Then
@@ -391,11 +390,11 @@ Partial Module modMain
             If numvargrob Then
                 ReDim varnamegrob(0 To numvargrob)
                 ReDim varpathgrob(0 To numvargrob)
-                ReDim varediteddrob(0 To numvargrob)
+                ReDim vareditedgrob(0 To numvargrob)
                 For i = 1 To numvargrob
                     Input(1, varpathgrob(i))
                     Input(1, varnamegrob(i))
-                    Input(1, varediteddrob(i))
+                    Input(1, vareditedgrob(i))
                 Next
 
             End If
@@ -404,12 +403,12 @@ Partial Module modMain
             If numvargrobsupport Then
                 ReDim varnamegrobsupport(0 To numvargrobsupport)
                 ReDim varpathgrobsupport(0 To numvargrobsupport)
-                ReDim varediteddrobsupport(0 To numvargrobsupport)
+                ReDim vareditedgrobsupport(0 To numvargrobsupport)
 
                 For i = 1 To numvargrobsupport
                     Input(1, varpathgrobsupport(i))
                     Input(1, varnamegrobsupport(i))
-                    Input(1, varediteddrobsupport(i))
+                    Input(1, vareditedgrobsupport(i))
                 Next
             End If
         Catch
@@ -431,7 +430,7 @@ Partial Module modMain
             ' locals above.
             FileOpen(1, fprojName, OpenMode.Output)
             Write(1, projlastsentdate)
-            Write(1, uedtg_file_num)
+            Write(1, grobDesignFileNum)
             Write(1, numvarvar)
 
             If numvarvar Then
@@ -447,7 +446,7 @@ Partial Module modMain
                 For i = 1 To numvargrob
                     Write(1, varpathgrob(i))
                     Write(1, varnamegrob(i))
-                    Write(1, varediteddrob(i))
+                    Write(1, vareditedgrob(i))
                 Next
             End If
 
@@ -457,7 +456,7 @@ Partial Module modMain
                 For i = 1 To numvargrobsupport
                     Write(1, varpathgrobsupport(i))
                     Write(1, varnamegrobsupport(i))
-                    Write(1, varediteddrobsupport(i))
+                    Write(1, vareditedgrobsupport(i))
                 Next
             End If
 
@@ -476,11 +475,12 @@ Partial Module modMain
 
         Dim projDirectory As String
         Dim lastSlash As Object
+        Dim i As Integer
 
         Try
             FileOpen(1, fprojName, OpenMode.Output)
 
-            ' lastSlash is first a 1-based position, then it is reused below as the loop counter.
+            ' lastSlash is a 1-based position.
             ' For "C:\proj\demo.hp2", LastIndexOf is 7, so lastSlash = 9 and projDirectory =
             ' Mid(..., 1, 7) = "C:\proj", with no trailing slash.
             lastSlash = fprojName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
@@ -493,47 +493,47 @@ Partial Module modMain
             Write(1, num_var_var)
 
             If num_var_var Then
-                For lastSlash = 1 To num_var_var
+                For i = 1 To num_var_var
                     ' A variable stored in the project's own folder is written with an empty path,
                     ' so the project file does not record that folder for it.
-                    If projDirectory = var_path_var(lastSlash) Then
+                    If projDirectory = var_path_var(i) Then
                         Write(1, "") 'ZIP PATH
                     Else
-                        Write(1, var_path_var(lastSlash)) 'ZIP PATH
+                        Write(1, var_path_var(i)) 'ZIP PATH
                     End If
 
                     ' The order path, name, edited date must stay the same as the read order in
                     ' UpdateLastDownloadProjectFile.
-                    Write(1, var_name_var(lastSlash))
-                    Write(1, var_edited_date_var(lastSlash))
+                    Write(1, var_name_var(i))
+                    Write(1, var_edited_date_var(i))
                 Next
             End If
 
             Write(1, num_var_grob)
             If num_var_grob Then
-                For lastSlash = 1 To num_var_grob
-                    If projDirectory = var_path_grob(lastSlash) Then
+                For i = 1 To num_var_grob
+                    If projDirectory = var_path_grob(i) Then
                         Write(1, "") 'ZIP PATH
                     Else
-                        Write(1, var_path_grob(lastSlash)) 'ZIP PATH
+                        Write(1, var_path_grob(i)) 'ZIP PATH
                     End If
 
-                    Write(1, var_name_grob(lastSlash))
-                    Write(1, var_edited_date_grob(lastSlash))
+                    Write(1, var_name_grob(i))
+                    Write(1, var_edited_date_grob(i))
                 Next
             End If
 
             Write(1, num_var_grob_ref)
             If num_var_grob_ref Then
-                For lastSlash = 1 To num_var_grob_ref
-                    If projDirectory = var_path_grob_support(lastSlash) Then
+                For i = 1 To num_var_grob_ref
+                    If projDirectory = var_path_grob_support(i) Then
                         Write(1, "") 'ZIP PATH
                     Else
-                        Write(1, var_path_grob_support(lastSlash)) 'ZIP PATH
+                        Write(1, var_path_grob_support(i)) 'ZIP PATH
                     End If
 
-                    Write(1, var_name_grob_support(lastSlash))
-                    Write(1, var_edited_date_grob_support(lastSlash))
+                    Write(1, var_name_grob_support(i))
+                    Write(1, var_edited_date_grob_support(i))
                 Next
             End If
             SaveProjectFile = True
