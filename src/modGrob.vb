@@ -164,9 +164,6 @@ Module modGrob
         Dim x As Integer
         Dim y As Integer
         Dim p, q As Object
-        Dim t As Integer
-        Dim u As Integer
-        Dim scol As Color
 
         ' first draw vertical lines
         For i = 1 To 132
@@ -261,11 +258,10 @@ Module modGrob
         centermode = CENTER_MODE_HOR_VER
 
         ' initalise variables
-        DrawPen = PIXEL_COLOR_BLACK
-        ' PIXEL_COLOR_BLACK has the value 1, which DrawPen reads as DRAW_MODE_PIXEL_ON.
-        CharSize = 1
-        CharHeight = 5
-        pixelColor = 1
+        DrawPen = DRAW_MODE_PIXEL_ON
+        CharSize = CHAR_SIZE_SMALL
+        CharHeight = CHAR_HEIGHT_SMALL
+        pixelColor = PIXEL_COLOR_BLACK
 
         ' initalise variable
         lastCW = 0
@@ -317,7 +313,6 @@ Module modGrob
         ' colorflag - true = draw using the stored color of the cell
 
         Dim mvx, mvy As Integer
-        Dim mvcol, mvrow As Integer
 
         Dim ou1, ou2 As Object ' used to store the pen color and fill color to reset to its original condition
 
@@ -738,7 +733,7 @@ Module modGrob
         Dim CGi, CGj As Object ' loop variables
         Dim cgtitle, cbutton, cgmsg As Object
         cgtitle = "UEdit GROB Editor"
-        cbutton = 305
+        cbutton = MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel
 
         ' If no region selected ask "Do you want to clear the whole work space?"
         If pickx0 = 0 Then
@@ -749,8 +744,8 @@ Module modGrob
 
         Cgbox1 = MsgBox(cgmsg, cbutton, cgtitle)
 
-        ' Only a result of 1 (MsgBoxResult.Ok) clears anything.
-        If Cgbox1 = 1 Then
+        ' Only Ok clears anything.
+        If Cgbox1 = MsgBoxResult.Ok Then
 
             ' if region selected
             If pickx0 <> 0 Then
@@ -878,13 +873,13 @@ Module modGrob
         Dim xmin, ymin, xmax, ymax As Object
         Dim cctitle, ccbutton, ccmsg As Object
         cctitle = "UEdit GROB Editor"
-        ccbutton = 305
+        ccbutton = MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel
 
         ccmsg = "Change the color of grob pixels to selected color?"
 
         ccbox1 = MsgBox(ccmsg, ccbutton, cctitle)
 
-        If ccbox1 = 1 Then ' change one or more "on" pixels to selected color
+        If ccbox1 = MsgBoxResult.Ok Then ' change one or more "on" pixels to selected color
 
             ' set limits at initial setting
             xmin = 1
@@ -933,12 +928,12 @@ Module modGrob
 
         Select Case previewSize
             ' Any previewSize other than 1 or 2 is left unchanged.
-            Case 1
-                previewSize = 2
+            Case GROB_PREVIEW_SIZE_SMALL
+                previewSize = GROB_PREVIEW_SIZE_LARGE
                 dradetix2frm.pictBoxGrobPreview.Width = 264
                 dradetix2frm.pictBoxGrobPreview.Height = 162
-            Case 2
-                previewSize = 1
+            Case GROB_PREVIEW_SIZE_LARGE
+                previewSize = GROB_PREVIEW_SIZE_SMALL
                 dradetix2frm.pictBoxGrobPreview.Width = 133
                 dradetix2frm.pictBoxGrobPreview.Height = 82
 
@@ -1089,24 +1084,24 @@ Module modGrob
 
         pixelColor = pixelColor + 1
         ' The colour steps through 1..6 and returns to 1 after 6.
-        If pixelColor > 6 Then
-            pixelColor = 1
+        If pixelColor > PIXEL_COLOR_PURPLE Then
+            pixelColor = PIXEL_COLOR_BLACK
         End If
 
         dradetix2frm.pictBoxPixelColor.Image = dradetix2frm.imgLstGrobToolBox.Images(12 + pixelColor)
 
         Select Case pixelColor
-            Case 1
+            Case PIXEL_COLOR_BLACK
                 dradetix2PenPixelOn.Color = Color.Black
-            Case 2
+            Case PIXEL_COLOR_RED
                 dradetix2PenPixelOn.Color = Color.Red
-            Case 3
+            Case PIXEL_COLOR_GREEN
                 dradetix2PenPixelOn.Color = Color.Green
-            Case 4
+            Case PIXEL_COLOR_BLUE
                 dradetix2PenPixelOn.Color = Color.Blue
-            Case 5
+            Case PIXEL_COLOR_YELLOW
                 dradetix2PenPixelOn.Color = Color.Yellow
-            Case 6
+            Case PIXEL_COLOR_PURPLE
                 dradetix2PenPixelOn.Color = Color.Purple
         End Select
 
@@ -1176,24 +1171,20 @@ Module modGrob
             enableChar = True ' set flag for character input
         Catch
             ' display error message and disable feature
-            Dim open_chargrbs(0) As Integer ' dimension open statement array
-            open_chargrbs(0) = 1
-            FileClose(open_chargrbs)
+            FileClose(1)
             MsgBox("Characters file 'chargrbs' not found!", MsgBoxStyle.Exclamation)
             enableChar = False ' disable character input
             Exit Sub
         Finally
             ' Finally also runs after the Exit Sub in Catch, so file number 1 is released on both
             ' paths.
-            Dim open_chargrbs(0) As Integer ' dimension open statement array
-            open_chargrbs(0) = 1
-            FileClose(open_chargrbs)
+            FileClose(1)
         End Try
     End Sub
 
     ' Process key input for writing characters into the work space
     Sub process_key_press_for_grob_editor(ByVal k As Integer)
-        Dim txx, tyy, cspg1x, cspg1y, cpgx, cpgy, c2pgx, c2pgy, c3pgx, c3pgy As Integer ' positional check
+        Dim txx, tyy, cspg1x, cspg1y, cpgx, cpgy As Integer ' positional check
 
         ' ---------------------------------------------------------------------
 
@@ -1277,17 +1268,17 @@ Module modGrob
                         ' CharHeight must match CharSize, because it sets how many rows are read
                         ' from the glyph at (csx1, csy1).
                         For cpgy = 1 To CharHeight
-                            If CharSize = 1 Then
+                            If CharSize = CHAR_SIZE_SMALL Then
                                 ' Glyph cells, off cells included, replace the work space as they
                                 ' are. grob_merge_mode is not applied.
                                 grob_cells(cpgx + mpx - 1, cpgy + mpy - 1) = char1_cells(cspg1x + cpgx - 1, cspg1y + cpgy - 1)
                             End If
 
-                            If CharSize = 2 Then
+                            If CharSize = CHAR_SIZE_MEDIUM Then
                                 grob_cells(cpgx + mpx - 1, cpgy + mpy - 1) = char2_cells(cspg1x + cpgx - 1, cspg1y + cpgy - 1)
                             End If
 
-                            If CharSize = 3 Then
+                            If CharSize = CHAR_SIZE_LARGE Then
                                 grob_cells(cpgx + mpx - 1, cpgy + mpy - 1) = char3_cells(cspg1x + cpgx - 1, cspg1y + cpgy - 1)
                             End If
                             grob_colors(cpgx + mpx - 1, cpgy + mpy - 1) = dradetix2PenPixelOn.Color
@@ -1328,7 +1319,7 @@ Module modGrob
                         grobSpace.DrawRectangle(dradetix2penSelectPoint, (mpx - 1) * 4, (mpy - 1) * 3, PIXEL_PER_CELL_X + 1, PIXEL_PER_CELL_Y + 1)
                     Else
                         ' end of line reached
-                        DrawGrob = False
+                        DrawGrob = 0
                         mpx = 0
                         mpy = 0
 

@@ -35,13 +35,13 @@ Partial Module modMain
 
     Public Sub GetApplicationInfo()
         Dim i As Integer
-        Dim calcProject As String
+        Dim lastProjectPath As String
         Dim numItems As Integer
-        Dim tmpPath As String
+        Dim settingsDir As String
         Dim myFontStyle As FontStyle
         Dim varPath As String
         Dim keepOpenUntilClosedByCloseVar, updated, isReadOnly, isGrob As Boolean
-        Dim fromCalc As Integer
+        Dim searchIndx As Integer
         Dim imageStr As String
 
         ' Exactly one of the two display boxes ends up enabled and visible.
@@ -60,11 +60,11 @@ Partial Module modMain
 
         ' Settings are read from a UEdit folder under the user's Documents when it exists, and
         ' from gCurDir otherwise. The same choice is made for the image path below.
-        tmpPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & IO.Path.DirectorySeparatorChar & "UEdit"
+        settingsDir = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & IO.Path.DirectorySeparatorChar & "UEdit"
         Try
 
-            If System.IO.Directory.Exists(tmpPath) Then
-                FileOpen(2, tmpPath & IO.Path.DirectorySeparatorChar & "dradetix2.ini", OpenMode.Input)
+            If System.IO.Directory.Exists(settingsDir) Then
+                FileOpen(2, settingsDir & IO.Path.DirectorySeparatorChar & "dradetix2.ini", OpenMode.Input)
             Else
                 FileOpen(2, gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2.ini", OpenMode.Input)
             End If
@@ -77,7 +77,7 @@ Partial Module modMain
                 For i = 0 To numItems - 1
                     Input(2, updated)
                     Input(2, varPath)
-                    Input(2, fromCalc)
+                    Input(2, searchIndx)
                     Input(2, isGrob)
                     Input(2, isReadOnly)
                     Input(2, keepOpenUntilClosedByCloseVar)
@@ -101,19 +101,19 @@ Partial Module modMain
 
             ' The stored value is inverted before Change_Preview_Size runs: 1 becomes 2 and
             ' anything else becomes 1.
-            If previewSize = 1 Then
-                previewSize = 2
+            If previewSize = GROB_PREVIEW_SIZE_SMALL Then
+                previewSize = GROB_PREVIEW_SIZE_LARGE
             Else
-                previewSize = 1
+                previewSize = GROB_PREVIEW_SIZE_SMALL
             End If
 
             Change_Preview_Size()
-            Input(2, calcProject)
+            Input(2, lastProjectPath)
             Input(2, numTimesUsed)
             Input(2, imageStr)
 
-            If System.IO.Directory.Exists(tmpPath) = True Then
-                Display_Grob_From_Str(imageStr, False, tmpPath & IO.Path.DirectorySeparatorChar & "dradetix2")
+            If System.IO.Directory.Exists(settingsDir) = True Then
+                Display_Grob_From_Str(imageStr, False, settingsDir & IO.Path.DirectorySeparatorChar & "dradetix2")
             Else
                 Display_Grob_From_Str(imageStr, False, gCurDir & IO.Path.DirectorySeparatorChar & "dradetix2")
             End If
@@ -181,8 +181,8 @@ Partial Module modMain
 
             ' A saved last project is reopened. Otherwise the recent-projects panel is set up only
             ' when the list is non-empty.
-            If calcProject <> "" Then
-                OpenProjectFile(calcProject)
+            If lastProjectPath <> "" Then
+                OpenProjectFile(lastProjectPath)
             Else
                 If gNumRecentProjects <> 0 Then
                     SetUpRecentProjectsPanelView()
@@ -209,8 +209,8 @@ Partial Module modMain
 
         Try
 
-            If System.IO.Directory.Exists(tmpPath) Then
-                FileOpen(2, tmpPath & IO.Path.DirectorySeparatorChar & "hp4xcmdlst", OpenMode.Input)
+            If System.IO.Directory.Exists(settingsDir) Then
+                FileOpen(2, settingsDir & IO.Path.DirectorySeparatorChar & "hp4xcmdlst", OpenMode.Input)
             Else
                 FileOpen(2, gCurDir & IO.Path.DirectorySeparatorChar & "hp4xcmdlst", OpenMode.Input)
             End If
@@ -344,13 +344,13 @@ Partial Module modMain
 
     Public Function CheckIfNeedToDownloadProject(ByVal prjFile As String) As Boolean
         Dim i As Integer
-        Dim numItems As Integer
-        Dim calcProjects(0), lastModDate(0) As String
-        Dim lastModTime(0) As Date
-        Dim filePaths(0), varnames(0) As String
-        Dim lastDateTime(0) As Date
-        Dim fileDateTime As Date
-        Dim fileIndx, varFound As Integer
+        Dim numVars As Integer
+        Dim varPaths(0), varNames(0) As String
+        Dim varEditedDates(0) As Date
+        Dim grobPaths(0), grobNames(0) As String
+        Dim grobEditedDates(0) As Date
+        Dim lastSentDate As Date
+        Dim grobDesignFileNum, numGrobs As Integer
 
         CheckIfNeedToDownloadProject = False
 
@@ -362,41 +362,41 @@ Partial Module modMain
             ' the Finally block still closes file 1.
             If Mid(prjFile, (Len(prjFile) - 3), 4) = ".hpx" Then Return True
 
-            Input(1, fileDateTime)
+            Input(1, lastSentDate)
 
-            Input(1, fileIndx)
+            Input(1, grobDesignFileNum)
 
-            Input(1, numItems)
+            Input(1, numVars)
 
-            If numItems <> 0 Then
-                ' Index 0 is unused, and entries run from 1 to numItems.
-                ReDim calcProjects(numItems), lastModDate(numItems), lastModTime(numItems)
-                For i = 1 To numItems
-                    Input(1, calcProjects(i))
-                    Input(1, lastModDate(i))
-                    Input(1, lastModTime(i))
-                    ' Returns True when any project entry is newer than the stored download time,
+            If numVars <> 0 Then
+                ' Index 0 is unused, and entries run from 1 to numVars.
+                ReDim varPaths(numVars), varNames(numVars), varEditedDates(numVars)
+                For i = 1 To numVars
+                    Input(1, varPaths(i))
+                    Input(1, varNames(i))
+                    Input(1, varEditedDates(i))
+                    ' Returns True when any variable entry is newer than the stored download time,
                     ' or when the stored time equals the fixed date compared here, which always
                     ' forces a download.
-                    If ((lastModTime(i).Ticks > fileDateTime.Ticks) Or fileDateTime = New Date(1990, 1, 1)) Then
+                    If ((varEditedDates(i).Ticks > lastSentDate.Ticks) Or lastSentDate = New Date(1990, 1, 1)) Then
                         CheckIfNeedToDownloadProject = True
                         Exit For
                     End If
                 Next
             End If
-            ' The variable section is read only when no project entry has already forced a
+            ' The GROB section is read only when no variable entry has already forced a
             ' download.
             If CheckIfNeedToDownloadProject = False Then
-                Input(1, varFound)
+                Input(1, numGrobs)
 
-                If varFound <> 0 Then
-                    ReDim filePaths(varFound), varnames(varFound), lastDateTime(varFound)
-                    For i = 1 To varFound
-                        Input(1, filePaths(i))
-                        Input(1, varnames(i))
-                        Input(1, lastDateTime(i))
+                If numGrobs <> 0 Then
+                    ReDim grobPaths(numGrobs), grobNames(numGrobs), grobEditedDates(numGrobs)
+                    For i = 1 To numGrobs
+                        Input(1, grobPaths(i))
+                        Input(1, grobNames(i))
+                        Input(1, grobEditedDates(i))
 
-                        If (lastDateTime(i).Ticks > fileDateTime.Ticks) Or fileDateTime = New Date(1990, 1, 1) Then
+                        If (grobEditedDates(i).Ticks > lastSentDate.Ticks) Or lastSentDate = New Date(1990, 1, 1) Then
                             CheckIfNeedToDownloadProject = True
                             Exit For
                         End If

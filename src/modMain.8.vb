@@ -33,12 +33,9 @@ Partial Module modMain
     Public Function ReadProjectFile(ByVal fprojName As String) As Boolean
         'NON SUPPORTING DEVELOPMENT IN PROGRESS
         Try
-        Dim ie, ip1, ip2, ig1, ig2, iv1, iv2 As Object
+        Dim ip1 As Object
             Dim lprjpth As String
             Dim st As String
-            Dim ResultRAFF As Integer
-            Dim rafftitle, rafftxt As Object
-            Dim raffbuttonsDefault As Object
 
             oldProj = False
             ' Handle 1 is fixed, and the Finally block closes it. Any other use of handle 1 must
@@ -211,9 +208,7 @@ Partial Module modMain
 
             Return False
         Finally
-            Dim rfibc(0 To 0) As Integer
-            rfibc(0) = 1
-            FileClose(rfibc)
+            FileClose(1)
 
             ' This runs even when reading failed, so an old-layout file always leaves
             ' projectUpdated set.
@@ -225,7 +220,6 @@ Partial Module modMain
     Public Sub DisplaySelectedGrob()
         Dim stcom As String
         Dim respo As Object
-        Dim raffmsgbuttons, raffprompt, rafftitle, raffbuttonsDefault As Object
         Dim currentEditTabIndex As Integer
         Dim currentRichTextBox As RichTextBox
 
@@ -249,11 +243,7 @@ Partial Module modMain
                         ' mpx = 0 is taken to mean no load point has been picked. Cancel is the
                         ' default button, so pressing Enter aborts.
                         If mpx = 0 Then
-                            raffmsgbuttons = MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel
-                            raffprompt = "Will load at (0,0)"
-                            rafftitle = "No load point selected!"
-
-                            respo = MsgBox(raffprompt, raffmsgbuttons, rafftitle)
+                            respo = MsgBox("Will load at (0,0)", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "No load point selected!")
                             If respo = MsgBoxResult.Cancel Then Exit Sub
                         End If
 
@@ -273,10 +263,6 @@ Partial Module modMain
 
     Public Sub Edit_Grob()
         Dim respo As Object
-        Dim raffmsgbuttons As Object
-        Dim raffprompt As Object
-        Dim rafftitle As Object
-        Dim raffbuttonsDefault As Object
         Dim currentEditTabIndex As Integer
         Dim resultDialog As DialogResult
         Dim tabPage As TabPage
@@ -302,12 +288,7 @@ Partial Module modMain
                     End If
 
                     If mpx = 0 Then
-                        raffmsgbuttons = MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel
-                        raffprompt = "Will load at (0,0)"
-                        rafftitle = "No load point selected!"
-
-
-                        respo = MsgBox(raffprompt, raffmsgbuttons, rafftitle)
+                        respo = MsgBox("Will load at (0,0)", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "No load point selected!")
                         If respo = MsgBoxResult.Cancel Then Exit Sub
                     End If
 
@@ -363,9 +344,6 @@ Partial Module modMain
         'annoying click noises from the floppy disk drive
 
         Dim nodeText As String
-        Dim nodeLevel As Integer = 0
-        Dim iccode As Integer = 0
-        Dim cntdir As Integer = 0
         Dim sarr() As String
         Dim strarr() As String
 

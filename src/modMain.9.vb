@@ -25,12 +25,12 @@ Partial Module modMain
         '--------------------------
         Try
             Select Case viewMode
-                Case 2
+                Case DOWNLOAD_FILE_VIEW
                     ' TreeNode.FullPath joins node texts with "\", so a drive node such as "C:\"
                     ' gives "C:\\dir"; collapsing the doubled separator gives a usable folder
                     ' path.
                     files = Directory.GetFiles(selNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar))
-                Case 3
+                Case DOWNLOAD_PROJECT_VIEW
                     files = Directory.GetFiles(selNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar), "*.hp2")
             End Select
         Catch
@@ -38,8 +38,8 @@ Partial Module modMain
             noError = False
         End Try
         Select Case viewMode
-            Case 2, 3
-                ' files is only assigned for modes 2 and 3, so it is only read here.
+            Case DOWNLOAD_FILE_VIEW, DOWNLOAD_PROJECT_VIEW
+                ' files is only assigned for these two views, so it is only read here.
                 If noError Then
                     If files.Length <> 0 Then
                         For Each fs In files
@@ -54,9 +54,9 @@ Partial Module modMain
                             ' ( for the file view)
                             '-------------------
                             Select Case viewMode
-                                Case 2
+                                Case DOWNLOAD_FILE_VIEW
                                     lstView.ImageIndex = 3
-                                Case 3
+                                Case DOWNLOAD_PROJECT_VIEW
                                     If CheckIfNeedToDownloadProject(fs) Then
                                         'hp4x file is in the project
                                         lstView.ImageIndex = 14
@@ -69,7 +69,7 @@ Partial Module modMain
                         Next
                     End If
                 End If
-            Case 4 '--------------------------------------------------------------
+            Case DOWNLOAD_FILE_FROM_CALC_VIEW '--------------------------------------------------------------
                 'recently changed files
                 '--------------------------------------------------------------
                 'Detect changed calc files
@@ -111,7 +111,7 @@ Partial Module modMain
         dradetix2frm.listViewDRADETIX2.EndUpdate()
         ' Only the changed-files view swaps the list for the empty-state label; other modes leave
         ' the label as it was.
-        If viewMode = 4 Then
+        If viewMode = DOWNLOAD_FILE_FROM_CALC_VIEW Then
             If Not oneOrMore Then
                 dradetix2frm.listViewDRADETIX2.Enabled = False
                 dradetix2frm.listViewDRADETIX2.Visible = False
@@ -358,7 +358,7 @@ Partial Module modMain
 
             '10 - Grob color (of current pictBoxPreview) as a string encode of ARGB values
             '--------------------------------------------------------------
-            pickx0 = 1 : picky0 = 1 : pickx1 = 131 : picky1 = 80
+            pickx0 = 1 : picky0 = 1 : pickx1 = GRID_X_CELL : picky1 = GRID_Y_CELL
             clr = GetGrobStr(False)
             Write(1, clr)
 
@@ -414,10 +414,10 @@ Partial Module modMain
             ' Width and height come first so the reader knows how many values follow: 131 × 80 =
             ' 10480 ARGB integers. Columns are the outer loop, each holding 80 rows, and
             ' grob_colors must be indexable from (1,1) to (131,80).
-            Write(1, 131)
-            Write(1, 80)
-            For i = 1 To 131
-                For j = 1 To 80
+            Write(1, GRID_X_CELL)
+            Write(1, GRID_Y_CELL)
+            For i = 1 To GRID_X_CELL
+                For j = 1 To GRID_Y_CELL
                     Write(1, grob_colors(i, j).ToArgb)
                 Next
             Next
@@ -427,7 +427,7 @@ Partial Module modMain
             FileClose(1)
         End Try
 
-        'Save dradetix2 TI command/function list
+        'Save dradetix2 HP command/function list
         '--------------------------------------------------------------
         Try
             FileOpen(1, prevDir + IO.Path.DirectorySeparatorChar + "hp4xcmdlst", OpenMode.Output)
