@@ -122,47 +122,47 @@ Partial Public Class dradetix2Form
         End If
 
         Select Case DrawOn
-            Case 1
+            Case DRAW_MODE_PIXEL_ON
                 dradetix2ToolTip.SetToolTip(pictBoxGrobPen, "Grob Pen Mode Pixel: On")
-            Case 2
+            Case DRAW_MODE_PIXEL_OFF
                 dradetix2ToolTip.SetToolTip(pictBoxGrobPen, "Grob Pen Mode Pixel: Off")
             Case Else
         End Select
 
         Select Case grob_merge_mode
-            Case 1
+            Case MERGE_MODE_REPL
                 dradetix2ToolTip.SetToolTip(pictBoxMergeMode, "Grob Merge Mode: REPL")
-            Case 2
+            Case MERGE_MODE_GOR
                 dradetix2ToolTip.SetToolTip(pictBoxMergeMode, "Grob Merge Mode: GOR")
-            Case 3
+            Case MERGE_MODE_GXOR
                 dradetix2ToolTip.SetToolTip(pictBoxMergeMode, "Grob Merge Mode: GXOR")
             Case Else
         End Select
 
         Select Case centermode
-            Case 1
+            Case CENTER_MODE_HOR_VER
                 dradetix2ToolTip.SetToolTip(pictBoxGrobCenterMode, "Grob Center Mode: Horizontal and Vertical")
-            Case 2
+            Case CENTER_MODE_HOR
                 dradetix2ToolTip.SetToolTip(pictBoxGrobCenterMode, "Grob Center Mode: Horizontal")
-            Case 3
+            Case CENTER_MODE_VER
                 dradetix2ToolTip.SetToolTip(pictBoxGrobCenterMode, "Grob Center Mode: Vertical")
             Case Else
         End Select
 
         Select Case DrawPen
-            Case 1
+            Case LINE_WIDTH_1_PIXEL
                 dradetix2ToolTip.SetToolTip(pictBoxGrobPenWidth, "Grob Pen Width: 1 pixel")
-            Case 2
+            Case LINE_WIDTH_3_PIXELS
                 dradetix2ToolTip.SetToolTip(pictBoxGrobPenWidth, "Grob Pen Width: 3 pixels")
             Case Else
         End Select
 
         Select Case CharSize
-            Case 1
+            Case CHAR_SIZE_SMALL
                 dradetix2ToolTip.SetToolTip(pictBoxCharSize, "Character Size: Small")
-            Case 2
+            Case CHAR_SIZE_MEDIUM
                 dradetix2ToolTip.SetToolTip(pictBoxCharSize, "Character Size: Medium")
-            Case 3
+            Case CHAR_SIZE_LARGE
                 dradetix2ToolTip.SetToolTip(pictBoxCharSize, "Character Size: Large")
             Case Else
         End Select
@@ -188,14 +188,13 @@ Partial Public Class dradetix2Form
     ''' position of the active variable tab is saved as the search start.
     ''' </summary>
     Private Sub dradetix2Form_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        Dim vareditor_idx, kval As Integer
+        Dim vareditor_idx As Integer
 
         vareditor_idx = dradetix2frm.tabVarEditor.SelectedIndex
 
         Try
-            If toolMode = 2 Then
-                kval = Asc(e.KeyChar)
-                Call process_key_press_for_grob_editor(kval)
+            If toolMode = VIEW_GROB_EDITOR Then
+                Call process_key_press_for_grob_editor(Asc(e.KeyChar))
                 e.Handled = True
             ElseIf vareditor_idx <> -1 Then
                 ' Read-only variables drop the keystroke, but the caret position below is still
@@ -220,7 +219,7 @@ Partial Public Class dradetix2Form
         kval = e.KeyValue
         Try
             ' Only the variable editor mode records the caret on key down.
-            If toolMode = 1 Then
+            If toolMode = VIEW_VAR_EDITOR Then
                 If vareditor_idx <> -1 Then
                     Dim vareditorRTBox As RichTextBox = dradetix2frm.tabVarEditor.TabPages(vareditor_idx).Controls.Item(0)
                     vareditorinfo(vareditor_idx).searchIndx = vareditorRTBox.SelectionStart
@@ -237,11 +236,8 @@ Partial Public Class dradetix2Form
 
     Private Sub pictBoxGrobWorkSpace_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pictBoxGrobWorkSpace.Paint
 
-        Dim g As Graphics
-
-        g = e.Graphics
         ' The grid is redrawn on every paint using the Graphics of that paint event.
-        Setup_GROBSpace(g)
+        Setup_GROBSpace(e.Graphics)
 
     End Sub
 
@@ -249,7 +245,7 @@ Partial Public Class dradetix2Form
 
         ' Pen width cycles 1..2 and shows toolbox images 8..9.
         DrawPen += 1
-        If DrawPen > 2 Then DrawPen = 1
+        If DrawPen > LINE_WIDTH_3_PIXELS Then DrawPen = LINE_WIDTH_1_PIXEL
 
         dradetix2frm.pictBoxGrobPenWidth.Image = dradetix2frm.imgLstGrobToolBox.Images(7 + DrawPen)
         Call dradetix2SetToolTip(False)
@@ -260,7 +256,7 @@ Partial Public Class dradetix2Form
 
         grob_merge_mode += 1
         ' Merge mode cycles 1..3 (REPL, GOR, GXOR) and shows images 10..12.
-        If grob_merge_mode > 3 Then grob_merge_mode = 1
+        If grob_merge_mode > MERGE_MODE_GXOR Then grob_merge_mode = MERGE_MODE_REPL
 
         dradetix2frm.pictBoxMergeMode.Image = dradetix2frm.imgLstGrobToolBox.Images(9 + grob_merge_mode)
         Call dradetix2SetToolTip(False)
@@ -271,7 +267,7 @@ Partial Public Class dradetix2Form
     Private Sub pictBoxGrobCenterMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxGrobCenterMode.Click
         centermode += 1
         ' Center mode cycles 1..3 and shows images 0..2.
-        If centermode > 3 Then centermode = 1
+        If centermode > CENTER_MODE_VER Then centermode = CENTER_MODE_HOR_VER
 
         dradetix2frm.pictBoxGrobCenterMode.Image = dradetix2frm.imgLstGrobToolBox.Images(centermode - 1)
         Call dradetix2SetToolTip(False)
@@ -285,15 +281,15 @@ Partial Public Class dradetix2Form
         ' Character size cycles 1..3 and shows images 3..5. CharHeight is set to 5, 7 or 9 to
         ' match.
         CharSize += 1
-        If CharSize > 3 Then CharSize = 1
+        If CharSize > CHAR_SIZE_LARGE Then CharSize = CHAR_SIZE_SMALL
 
         Select Case CharSize
-            Case 1
-                CharHeight = 5
-            Case 2
-                CharHeight = 7
-            Case 3
-                CharHeight = 9
+            Case CHAR_SIZE_SMALL
+                CharHeight = CHAR_HEIGHT_SMALL
+            Case CHAR_SIZE_MEDIUM
+                CharHeight = CHAR_HEIGHT_MEDIUM
+            Case CHAR_SIZE_LARGE
+                CharHeight = CHAR_HEIGHT_LARGE
         End Select
 
 
@@ -307,7 +303,7 @@ Partial Public Class dradetix2Form
         DrawOn += 1
         ' Pen mode cycles 1..2 (pixel on, pixel off) and shows images 6..7. Together with the
         ' other mode buttons this uses toolbox images 0..12 with no overlap.
-        If DrawOn > 2 Then DrawOn = 1
+        If DrawOn > DRAW_MODE_PIXEL_OFF Then DrawOn = DRAW_MODE_PIXEL_ON
 
         dradetix2frm.pictBoxGrobPen.Image = dradetix2frm.imgLstGrobToolBox.Images(5 + DrawOn)
         Call dradetix2SetToolTip(False)
@@ -370,7 +366,7 @@ Partial Public Class dradetix2Form
 
                         ' A move is accepted only if the whole box stays inside cells 1..131 by
                         ' 1..80; otherwise the last valid outline stays.
-                        If (x0 >= 1) And (y0 >= 1) And (x1 <= 131) And (y1 <= 80) Then
+                        If (x0 >= 1) And (y0 >= 1) And (x1 <= GRID_X_CELL) And (y1 <= GRID_Y_CELL) Then
                             ' smvx0 = 0 means no move outline has been drawn yet.
                             If (smvx0 <> 0) Then
                                 grobSpace.DrawRectangle(dradetix2PenGrid, (smvx0 - 1) * 4, (smvy0 - 1) * 3, (smvx1 - smvx0 + 1) * 4, (smvy1 - smvy0 + 1) * 3)

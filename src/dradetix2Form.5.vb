@@ -74,14 +74,14 @@ Partial Public Class dradetix2Form
                     DrawDown = 0     ' reset back to Draw Grob
                 End If
             End If
-            dradetix2frm.pictBoxPickUpGrob.Image = dradetix2frm.imgLstGrobToolBox.Images(&H16)  ' Pick Up Grob Down
+            dradetix2frm.pictBoxPickUpGrob.Image = dradetix2frm.imgLstGrobToolBox.Images(22)  ' Pick Up Grob Down
         ElseIf DrawGrob = 2 Then
             'delete pixel
             Draw_Pixel(DrawOn, mouseX, mouseY, 0)
             DrawDown = 0    ' reset to Draw Grob
             mpxCW0 = 0
             dradetix2frm.pictBoxGrobWorkSpace.Cursor = Cursors.Arrow
-            dradetix2frm.pictBoxSelectPoint.Image = dradetix2frm.imgLstGrobToolBox.Images(&H14)  ' Select Point
+            dradetix2frm.pictBoxSelectPoint.Image = dradetix2frm.imgLstGrobToolBox.Images(20)  ' Select Point
         ElseIf DrawGrob = 4 Then
             Dim x As Integer
             Dim y As Integer
@@ -98,7 +98,7 @@ Partial Public Class dradetix2Form
             grobSpaceBrushPixelOn.Color = dradetix2PenPixelOn.Color
             dradetix2frm.ButtonPixelColorEdit.BackColor = grobSpaceBrushPixelOn.Color
             dradetix2frm.pictBoxGrobWorkSpace.Cursor = Cursors.Arrow
-            dradetix2frm.PictureBoxPickColor.Image = dradetix2frm.imgLstGrobToolBox.Images(&H1B)  ' Pick Color
+            dradetix2frm.PictureBoxPickColor.Image = dradetix2frm.imgLstGrobToolBox.Images(27)  ' Pick Color
         Else
             ' Remove Select Box if it exist
             Dim x As Integer
@@ -124,7 +124,7 @@ Partial Public Class dradetix2Form
                 picky1 = 0
                 DrawGrob = 0    ' reset to Draw Grob
                 lblDeltaxy.Text = ""
-                dradetix2frm.pictBoxMoveGrob.Image = dradetix2frm.imgLstGrobToolBox.Images(&H18)  ' Move Grob
+                dradetix2frm.pictBoxMoveGrob.Image = dradetix2frm.imgLstGrobToolBox.Images(24)  ' Move Grob
             Else
                 ' Start the Grob Move action
                 dmvx = x - pickx0
@@ -227,49 +227,49 @@ Partial Public Class dradetix2Form
         Change_Color()
     End Sub
     Private Sub menuItemCutGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCutGrob.Click
-        ' Unlike the toolbox picture boxes, the menu versions switch to tool view 2 before running
+        ' Unlike the toolbox picture boxes, the menu versions switch to the GROB editor before running
         ' the grob action.
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Cut_Grob()
     End Sub
 
     Private Sub menuItemCopyGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCopyGrob.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Copy_Grob()
     End Sub
 
     Private Sub menuItemPasteGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemPasteGrob.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Paste_Grob()
     End Sub
 
     Private Sub menuItemClearWorkSpace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemClearWorkSpace.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         New_Grob()
     End Sub
 
     Private Sub menuItemSelectPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSelectPoint.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Select_Point()
     End Sub
 
     Private Sub menuItemSelectRegion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSelectRegion.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Pick_Up_Grob()
     End Sub
 
     Private Sub menuItemMoveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemMoveGrob.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Move_Grob()
     End Sub
 
     Private Sub menuItemCenterGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemCenterGrob.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Center_Grob()
     End Sub
 
     Private Sub menuItemDrawLineBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemDrawLineBox.Click
-        SetToolView(2)
+        SetToolView(VIEW_GROB_EDITOR)
         Draw_Line_Box()
     End Sub
 
@@ -652,7 +652,7 @@ Partial Public Class dradetix2Form
                 If dirs.Length <> 0 Then
                     ' i tracks the position of the folder just added, so its subfolders attach to
                     ' that node and not to another one.
-                    Dim i As Object = 0
+                    Dim i As Integer = 0
 
                     For Each dir In dirs
                         ' add the directory 
@@ -697,13 +697,9 @@ Partial Public Class dradetix2Form
 
 
     Private Sub treeViewDRADETIX2_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeViewDRADETIX2.AfterSelect
-        Dim selectedNode As TreeNode
-
-        selectedNode = e.Node        ' get the select Node 
-
         ' Display the Directory or File information in the Project View 
 
-        Display_File_Or_Project_View(selectedNode)
+        Display_File_Or_Project_View(e.Node)
 
     End Sub
 
@@ -711,20 +707,20 @@ Partial Public Class dradetix2Form
     Private Sub pictBoxProjectView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxProjectView.Click
         ' Set the Project View Mode
 
-        SetUpView(&H1)        ' view = project view
+        SetUpView(PROJECT_VIEW)
     End Sub
 
     Private Sub pictBoxDownloadProjView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxDownloadProjView.Click
         ' Set the Download View Mode Active
 
-        SetUpView(&H3)        ' view = download view
+        SetUpView(DOWNLOAD_PROJECT_VIEW)
 
     End Sub
 
     Private Sub pictBoxDownloadFileView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxDownloadFileView.Click
 
         ' view = download file view
-        SetUpView(&H2)
+        SetUpView(DOWNLOAD_FILE_VIEW)
 
     End Sub
 

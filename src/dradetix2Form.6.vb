@@ -9,22 +9,20 @@ Partial Public Class dradetix2Form
 		Dim fn As String
 		Dim files() As String
 		Dim fndx As Integer
-		Dim cfi As Integer
-		Dim lvint As ListViewItem
-		Dim lvin As System.Windows.Forms.ListView.SelectedListViewItemCollection
-		Dim lvid As Integer
+		Dim selectedListItems As System.Windows.Forms.ListView.SelectedListViewItemCollection
+		Dim fileCount As Integer
 		Dim updateFile As Boolean
 		Dim dateTimeProject As Date
 		Dim version As Integer
 		Dim projectFile As String
-		Dim projectName As String
+		Dim projectDirectory As String
 		Dim line As String
 		Dim numVars As Integer
 		Dim returnCode As Object
 		Dim filename As String
 		Dim fpos As Integer
 		Dim result As Object
-		Dim lvivar As ListViewItem
+		Dim selectedItem As ListViewItem
 		Dim rtb As RichTextBox
 		Dim projectFolder() As String
 		Dim projectfilename() As String
@@ -47,9 +45,8 @@ Partial Public Class dradetix2Form
 			' this is not 0, so items cannot be dropped back onto their own list. It is reset once
 			' DoDragDrop returns.
 			dropDataSource = 1
-			lvint = e.Item
 			ReDim files(0)
-			Dim adata As New System.Windows.Forms.DataObject
+			Dim dragData As New System.Windows.Forms.DataObject
 			' Starts as True so file and calculator views always drag. Project view clears it and
 			' sets it again only when at least one variable qualifies to be sent.
 			updateFile = True
@@ -67,22 +64,21 @@ Partial Public Class dradetix2Form
 			ReDim varDateTime(0)
 			ReDim varprojTitle(0)
 			ReDim varversions(0)
-			lvin = dradetix2frm.listViewDRADETIX2.SelectedItems
-			lvid = 0
-			cfi = 0
-			If viewMode <> 4 Then
-				If viewMode = 2 Then
-					For Each lvivar In lvin
+			selectedListItems = dradetix2frm.listViewDRADETIX2.SelectedItems
+			fileCount = 0
+			If viewMode <> DOWNLOAD_FILE_FROM_CALC_VIEW Then
+				If viewMode = DOWNLOAD_FILE_VIEW Then
+					For Each selectedItem In selectedListItems
 						' The root node text can end in a backslash, which makes FullPath hold a
 						' doubled separator. Collapsing "\\" keeps the path valid.
-						fn = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lvivar.Text
-						ReDim Preserve files(lvid)
-						files(lvid) = fn
-						lvid = lvid + 1
+						fn = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & selectedItem.Text
+						ReDim Preserve files(fileCount)
+						files(fileCount) = fn
+						fileCount = fileCount + 1
 					Next
-				ElseIf viewMode = 3 Then
+				ElseIf viewMode = DOWNLOAD_PROJECT_VIEW Then
 					' Only the first selected item is read as the project file.
-					projectFile = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & lvin.Item(0).Text
+					projectFile = dradetix2frm.treeViewDRADETIX2.SelectedNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar & selectedListItems.Item(0).Text
 					updateFile = False
 
 					Try
@@ -106,11 +102,11 @@ Partial Public Class dradetix2Form
 									   MessageBoxDefaultButton.Button1)
 						Else
 							' fpos is the 1-based position just after the last backslash, and
-							' projectName is the folder without its trailing backslash. For
-							' "C:\P\a.hp2", LastIndexOf gives 4, fpos is 6 and projectName is
+							' projectDirectory is the folder without its trailing backslash. For
+							' "C:\P\a.hp2", LastIndexOf gives 4, fpos is 6 and projectDirectory is
 							' "C:\P".
 							fpos = projectFile.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2
-							projectName = Mid(projectFile, 1, fpos - 2)
+							projectDirectory = Mid(projectFile, 1, fpos - 2)
 							' The project file is read in this order: last download time, version,
 							' a count with that many folder/filename/time triplets, then a second
 							' count with its own triplets. Reading out of order breaks every later
@@ -130,7 +126,7 @@ Partial Public Class dradetix2Form
 									' An empty folder entry means the file sits in the project's
 									' own folder.
 									If projectFolder(fndx) = "" Then
-										projectFolder(fndx) = projectName
+										projectFolder(fndx) = projectDirectory
 									End If
 									Input(1, projectfilename(fndx))
 									Input(1, projectdatetime(fndx))
@@ -139,9 +135,9 @@ Partial Public Class dradetix2Form
 									If projectdatetime(fndx).Ticks > dateTimeProject.Ticks Or sendOnlyUpdatedVars = False Or dateTimeProject = #1/1/1990# Then
 										fn = projectFolder(fndx) & IO.Path.DirectorySeparatorChar & projectfilename(fndx)
 										'UPDATE 0.52b:  Created array of named variables to be sent.
-										ReDim Preserve files(lvid)
-										files(lvid) = fn
-										lvid = lvid + 1
+										ReDim Preserve files(fileCount)
+										files(fileCount) = fn
+										fileCount = fileCount + 1
 										updateFile = True
 									End If
 								Next
@@ -154,7 +150,7 @@ Partial Public Class dradetix2Form
 								For fndx = 1 To numVars
 									Input(1, varFolder(fndx))
 									If varFolder(fndx) = "" Then
-										varFolder(fndx) = projectName
+										varFolder(fndx) = projectDirectory
 									End If
 									Input(1, varFilename(fndx))
 									Input(1, varDateTime(fndx))
@@ -163,9 +159,9 @@ Partial Public Class dradetix2Form
 									If varDateTime(fndx).Ticks > dateTimeProject.Ticks Or sendOnlyUpdatedVars = False Or dateTimeProject = #1/1/1990# Then
 										fn = varFolder(fndx) & IO.Path.DirectorySeparatorChar & varFilename(fndx)
 										'UPDATE 0.52b:  Created array of named variables to be sent.
-										ReDim Preserve files(lvid)
-										files(lvid) = fn
-										lvid = lvid + 1
+										ReDim Preserve files(fileCount)
+										files(fileCount) = fn
+										fileCount = fileCount + 1
 										updateFile = True
 									End If
 								Next
@@ -193,7 +189,7 @@ Partial Public Class dradetix2Form
 			Else
 				' As in project view, only an item that still has an updated page is sent.
 				updateFile = False
-				For Each lvivar In lvin
+				For Each selectedItem In selectedListItems
 					'Find file in temporary project that matches the varint the user is tring to send to the HP
 					For fndx = 0 To gvarEditorPage - 1
 						If vareditorinfo(fndx).fromCalc = True And vareditorinfo(fndx).updated = True Then
@@ -212,7 +208,7 @@ Partial Public Class dradetix2Form
 									End If
 								End If
 							End If
-							If filename = lvivar.Text Then
+							If filename = selectedItem.Text Then
 								Exit For
 							End If
 						End If
@@ -224,26 +220,26 @@ Partial Public Class dradetix2Form
 					rtb.SaveFile(fn, RichTextBoxStreamType.PlainText)
 
 					'Add newly created file to list of allfiles to be sent to HP
-					ReDim Preserve files(lvid)
-					files(lvid) = fn
-					lvid = lvid + 1
+					ReDim Preserve files(fileCount)
+					files(fileCount) = fn
+					fileCount = fileCount + 1
 					updateFile = True
 				Next
 			End If
 			If updateFile = True Then
-				adata.SetData(DataFormats.FileDrop, files)
+				dragData.SetData(DataFormats.FileDrop, files)
 				' DoDragDrop returns only when the drag ends. gDragDropValidDrop holds the last
 				' effect reported by GiveFeedback during the drag.
-				result = listViewDRADETIX2.DoDragDrop(adata, DragDropEffects.All)
+				result = listViewDRADETIX2.DoDragDrop(dragData, DragDropEffects.All)
 				If gDragDropValidDrop Then
-					If viewMode = 3 Then
+					If viewMode = DOWNLOAD_PROJECT_VIEW Then
 						' This is called only after a valid drop, so a cancelled drag leaves the
 						' project's stored download time unchanged.
 						UpdateLastDownloadProjectFile(projectFile)
 						Display_File_Or_Project_View(dradetix2frm.treeViewDRADETIX2.SelectedNode)
 						SetUpProjectViewNodes()
 					End If
-					If viewMode = 4 Then
+					If viewMode = DOWNLOAD_FILE_FROM_CALC_VIEW Then
 						'Change status of every temporary variable sent to not updated
 						For fndx = 0 To gvarEditorPage - 1
 							If Array.IndexOf(files, vareditorinfo(fndx).filePath) <> -1 Then
@@ -266,9 +262,9 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub listViewDRADETIX2_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles listViewDRADETIX2.DragEnter
-		' The list takes file drops only in file view (2), and only when the drag did not start
+		' The list takes file drops only in the download file view, and only when the drag did not start
 		' from this list.
-		If e.Data.GetDataPresent(DataFormats.FileDrop) And dropDataSource = 0 And viewMode = 2 Then
+		If e.Data.GetDataPresent(DataFormats.FileDrop) And dropDataSource = 0 And viewMode = DOWNLOAD_FILE_VIEW Then
 			e.Effect = DragDropEffects.All
 		Else
 			e.Effect = DragDropEffects.None
@@ -298,11 +294,11 @@ Partial Public Class dradetix2Form
 		If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 			' A drag that started in the list can be dropped on the editor panel only in file
 			' view. In other views it is refused.
-			If dropDataSource = 1 And viewMode <> 2 Then
+			If dropDataSource = 1 And viewMode <> DOWNLOAD_FILE_VIEW Then
 				e.Effect = DragDropEffects.None
 			Else
 				e.Effect = DragDropEffects.All
-				If viewMode = 4 Then
+				If viewMode = DOWNLOAD_FILE_FROM_CALC_VIEW Then
 					dropDataSource = 0
 				End If
 			End If
@@ -330,7 +326,7 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub pictBoxFromToCalcView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxFromToCalcView.Click
-		SetUpView(4)
+		SetUpView(DOWNLOAD_FILE_FROM_CALC_VIEW)
 	End Sub
 
 	Private Sub pictBoxVarEditorEditGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxVarEditorEditGrob.Click
@@ -350,11 +346,11 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub pictBoxViewVarEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxViewVarEditor.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 	End Sub
 
 	Private Sub pictBoxViewGrobEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxViewGrobEditor.Click
-		SetToolView(2)
+		SetToolView(VIEW_GROB_EDITOR)
 	End Sub
 
 	Private Sub pictBoxChangeSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxChangeSize.Click
@@ -362,19 +358,19 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub menuItemViewVarEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemViewVarEditor.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 	End Sub
 
 	Private Sub menuItemViewGrobEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemViewGrobEditor.Click
-		SetToolView(2)
+		SetToolView(VIEW_GROB_EDITOR)
 	End Sub
 
 	Private Sub menuItemViewDownloadProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemViewDownloadProject.Click
-		SetUpView(3)
+		SetUpView(DOWNLOAD_PROJECT_VIEW)
 	End Sub
 
 	Private Sub menuItemViewDownloadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemViewDownloadFile.Click
-		SetUpView(2)
+		SetUpView(DOWNLOAD_FILE_VIEW)
 	End Sub
 
 	Private Sub menuItemReadOnly_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemReadOnly.Click
@@ -418,7 +414,7 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub pictBoxAddVar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxAddVar.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 		Add_Var("", "")
 	End Sub
 
@@ -427,20 +423,16 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub pictBoxRemoveVar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxRemoveVar.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 		RemoveSelectedVarFromProject()
 	End Sub
 
 	Private Sub treeViewProject_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles treeViewProject.DoubleClick
-		Dim tn As TreeNode
-		Dim tv As TreeView
-		tv = dradetix2frm.treeViewProject
-		tn = tv.SelectedNode
-		treeViewProjectOpenVar(tn)
+		treeViewProjectOpenVar(dradetix2frm.treeViewProject.SelectedNode)
 	End Sub
 
 	Private Sub menuItemAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemAddItem.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 		Add_Var("", "")
 	End Sub
 
@@ -449,7 +441,7 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub pictBoxCloseAllPrjVars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCloseAllPrjVars.Click
-		SetToolView(1)
+		SetToolView(VIEW_VAR_EDITOR)
 		CloseAllPrjVars(False)
 	End Sub
 
@@ -485,11 +477,11 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub menuItemViewProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemViewProject.Click
-		SetUpView(1)
+		SetUpView(PROJECT_VIEW)
 	End Sub
 
 	Private Sub menuItemViewDownloadFromCalculator_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemViewDownloadFromCalculator.Click
-		SetUpView(4)
+		SetUpView(DOWNLOAD_FILE_FROM_CALC_VIEW)
 	End Sub
 
 	Private Sub pictBoxSetSendVarOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictBoxSetSendVarOption.Click
@@ -497,12 +489,12 @@ Partial Public Class dradetix2Form
 	End Sub
 
 	Private Sub menuItemOpenGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemOpenGrob.Click
-		SetToolView(2)
+		SetToolView(VIEW_GROB_EDITOR)
 		OpenGrob()
 	End Sub
 
 	Private Sub menuItemSaveGrob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItemSaveGrob.Click
-		SetToolView(2)
+		SetToolView(VIEW_GROB_EDITOR)
 		SaveGrob()
 	End Sub
 
@@ -523,10 +515,8 @@ Partial Public Class dradetix2Form
 	Private Sub listViewDRADETIX2_GiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs) Handles listViewDRADETIX2.GiveFeedback
 		' This event fires repeatedly during a drag. The flag reflects only the most recent
 		' effect, which is the one in force when the drop happens.
-		Dim valid As Object
 		gDragDropValidDrop = False
-		valid = e.Effect
-		If valid <> DragDropEffects.None Then
+		If e.Effect <> DragDropEffects.None Then
 			gDragDropValidDrop = True
 		End If
 	End Sub

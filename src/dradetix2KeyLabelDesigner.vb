@@ -18,11 +18,9 @@ Public Class dradetix2KeyLabelDesigner
     Private Sub ButtonClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClearAll.Click
         Dim i As Integer
         For i = 0 To 49 Step 1
-            Dim keyLabelTextBoxCurrentItem As TextBox
-            keyLabelTextBoxCurrentItem = keyLabelTextBoxLabelControls(i)
             ' Clearing the text raises TextChanged for each box, and changeLabelColor then turns
             ' it white. No separate recolouring pass is needed.
-            keyLabelTextBoxCurrentItem.Text = ""
+            keyLabelTextBoxLabelControls(i).Text = ""
         Next i
     End Sub
 
@@ -33,11 +31,9 @@ Public Class dradetix2KeyLabelDesigner
     Private Sub dradetix2KeyLabelDesigner_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim i As Integer
         For i = 0 To 49 Step 1
-            Dim keyLabelTextBoxCurrentItem As TextBox
-            keyLabelTextBoxCurrentItem = keyLabelTextBoxLabelControls(i)
             ' The index here is the same slot index used when the entries are loaded, so a label
             ' returns to the key it was read from.
-            keyLabels(i) = keyLabelTextBoxCurrentItem.Text
+            keyLabels(i) = keyLabelTextBoxLabelControls(i).Text
         Next i
     End Sub
 

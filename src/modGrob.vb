@@ -99,9 +99,9 @@ Module modGrob
     Public clipy As Integer
 
     ' *** GROB properties
-    ' DrawPen = 1 = set pixels on; 2 = clear pixels off if pressed
+    ' DrawPen = pen width: 1 = 1 pixel, 2 = 3 pixels
     ' DrawDown = 1 if mouse button depressed
-    ' DrawOn = 1 = any GROB tool button has been pressed; 0 = otherwise
+    ' DrawOn = pen mode: 1 = set pixels on, 2 = clear pixels
     ' CharSize = 1 small, 2 medium, 3 large
     ' CharHeight = 5 small, 7 medium, 9 large
     ' PixelColor is set by the Pixel Color tool button
@@ -246,8 +246,8 @@ Module modGrob
     ' sets up the GROB toolbox settings and flags
     Sub Setup_GROBToolBox()
 
-        ' DrawOn = 1 = any GROB tool button has been pressed; 0 = otherwise
-        DrawOn = 1
+        ' DrawOn = pen mode: 1 = set pixels on, 2 = clear pixels
+        DrawOn = DRAW_MODE_PIXEL_ON
 
         ' default GROB state
         grob_merge_mode = MERGE_MODE_REPL
@@ -258,7 +258,7 @@ Module modGrob
         centermode = CENTER_MODE_HOR_VER
 
         ' initalise variables
-        DrawPen = DRAW_MODE_PIXEL_ON
+        DrawPen = LINE_WIDTH_1_PIXEL
         CharSize = CHAR_SIZE_SMALL
         CharHeight = CHAR_HEIGHT_SMALL
         pixelColor = PIXEL_COLOR_BLACK
@@ -421,9 +421,9 @@ Module modGrob
 
             Draw_A_Pixel(DM, xcell, ycell, not_sel_merge, False)
 
-            ' if the pen clears pixels, clear the 8 surrounding pixels as well
+            ' if the pen is 3 pixels wide, draw the 8 surrounding pixels as well
 
-            If DrawPen = DRAW_MODE_PIXEL_OFF And not_sel_merge Then
+            If DrawPen = LINE_WIDTH_3_PIXELS And not_sel_merge Then
 
                 ' pixel on left
                 If xcell - 1 >= 1 Then
