@@ -7,6 +7,8 @@ Imports Microsoft.Win32 'Registry Class
 Partial Public Class dradetix2Form
     Inherits System.Windows.Forms.Form
 
+#Region "Form Declarations"
+
     ''' <summary>
     ''' Non-visual components added to this container are disposed when the container is disposed.
     ''' The field stays Nothing until something assigns it.
@@ -109,4 +111,7 @@ Partial Public Class dradetix2Form
     Friend WithEvents PictBoxHelpDoc As PictureBox
     Friend WithEvents PictureBoxWWW As PictureBox
     Friend WithEvents menuItemVarEditorFont As MenuItem
+
+#End Region
+
 End Class
