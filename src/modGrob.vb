@@ -86,7 +86,7 @@ Module modGrob
     ' allows entry of characters
     Public enableChar As Boolean
     'previewSize: 1 = small, 2 = large
-    Public previewSize As Integer = 1
+    Public previewSize As Integer = GROB_PREVIEW_SIZE_SMALL
 
     ' *** GROB selection - point x0, y0 is the first picked point, x1, y1 picked as last point
     Public pickx0 As Integer

@@ -105,8 +105,8 @@ Partial Module modMain
     Public varEditorSelFont As Font = New Font("Times", 10, FontStyle.Bold)
     Public gChangeAsciiSym As Boolean
     Public angle As Integer = 0
-    Public fraction_mark As Integer = 1 '0=point,1=comma
-    Public translate As Integer = 3     '0=none,1=RadType,2=Mode,3=RewriteCmd -- default use method 3
+    Public fraction_mark As Integer = 1 '0=comma,1=point
+    Public translate As Integer = 3     '0=none,1=line ends,2=chars 128-159,3=chars 128-255 -- default use method 3
 
     '////------dradetix2 editor variables------//
     Public gvarEditorPage As Integer = 0
