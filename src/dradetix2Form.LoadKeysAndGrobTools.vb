@@ -37,7 +37,6 @@ Partial Public Class dradetix2Form
     ''' place.
     ''' </summary>
     Private Sub dradetix2SetToolTip(ByVal initAll As Boolean)
-        Dim sp, i, j, x, y As Integer
 
         If initAll = True Then
             dradetix2ToolTip.SetToolTip(pictBoxPenPosition, "Grob Pen Position")
@@ -276,7 +275,6 @@ Partial Public Class dradetix2Form
 
     Private Sub pictBoxCharSize_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pictBoxCharSize.Click
 
-        Dim sp As Integer
 
         ' Character size cycles 1..3 and shows images 3..5. CharHeight is set to 5, 7 or 9 to
         ' match.

@@ -704,7 +704,7 @@ Module modGrob
 
         ' redraws the region (dxs, dys) with width dwid and height dhgt from the grob_cells array
 
-        Dim DGj, DGi, DGk, DGl As Integer ' loop variables
+        Dim DGj, DGi As Integer ' loop variables
 
         ' An empty region (dwid or dhgt 0) draws nothing. Cells are redrawn in their stored
         ' colours.
@@ -953,7 +953,7 @@ Module modGrob
     ' relies on centermode to determine whether the selection is centered horizontally, vertically or both
     Sub Center_Grob()
 
-        Dim centperpx0, centperpy0, centperpx1, centperpy1 As Object
+        Dim centperpx0, centperpy0 As Object
         Dim c_x0, c_y0, c_x1, c_y1 As Object
         Dim ctitle As Object
         ctitle = "Center GROB"
