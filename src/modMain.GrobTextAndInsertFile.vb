@@ -114,7 +114,7 @@ Partial Module modMain
                 If MessageBox.Show("GROB Space has been edited." + vbCrLf + "OK to load GROB file?", "Load GROB", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then Exit Sub
             End If
             If mpx = 0 Then
-                If MsgBox("Will load at (0,0)", MsgBoxStyle.OKCancel Or MsgBoxStyle.Exclamation, "No load point selected!") = MsgBoxResult.Cancel Then Exit Sub
+                If MsgBox("Will load at (0,0)", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "No load point selected!") = MsgBoxResult.Cancel Then Exit Sub
             End If
             Read_GrobData(grobFileName, False)
             grob_dirty = 0
